@@ -1,0 +1,56 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents mFile As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mNew As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mOpen As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mSave As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSaveAs As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mExport As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mImport As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mExit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mEdit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mUndo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mCut As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mCopy As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep5 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mPaste As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep6 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mPasteSkip As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep7 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mClear As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mClearSep As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mAppendCol As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep18 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mCaptureMissingItems As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mInsMissSep As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mInsert As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mHotKey As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mKeyStroke As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mTimeDelay As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mDataColumn As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep8 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mNewFormField As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep15 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mGoForwardLink As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mGoBack As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mWaitrefresh As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mWaitSep As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mMouseClick As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mInsertRow As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep9 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mDeleteRow As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mDeleteColumn As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep10 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mFill As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fDown As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fDownSelection As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fUp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fUpSelection As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fRight As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents fRightSelection As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fLeft As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents fLeftSelection As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mResetWidthSep As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mResetColWidth As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mResetSep As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mMarkRow As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mMarkRowNotLoaded As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mMarkRowLoaded As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents GetMouseCoordSep As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mGetMouseCoord As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mAutoFill As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mAutoFillAll As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mContents As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep11 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mDemo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep12 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mSep13 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mVisitWebsite As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mOtherProducts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Public WithEvents HeadBtn As System.Windows.Forms.Button
+    Public WithEvents LoadBtn As System.Windows.Forms.Button
+    Public WithEvents OpenBtn As System.Windows.Forms.Button
+    Public WithEvents SaveBtn As System.Windows.Forms.Button
+    Public WithEvents HlpBtn As System.Windows.Forms.Button
+    Public WithEvents CapBtn As System.Windows.Forms.Button
+    Public WithEvents SetBtn As System.Windows.Forms.Button
+    Public WithEvents DemoBtn As System.Windows.Forms.Button
+    Public WithEvents DescTBox As System.Windows.Forms.TextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Grid1 As FlexCell.Grid
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cdSave As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents cdOpen As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Public WithEvents Undo1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mCut1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mEditSep11 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mCopy1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mPaste1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mPasteSkip1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mEditSep21 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mClear1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents SepbeforeInsertCol1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents appCol1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents addRow1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+End Class
