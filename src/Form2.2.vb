@@ -53,7 +53,7 @@ Partial Public Class Form2
         SaveBtn.Enabled = True
         SavedChanges = False
     End Sub
-    Private Sub Form2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Form2_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         ' A fresh window starts as saved, so closing without edits shows no save prompt.
         SavedChanges = True
@@ -91,7 +91,7 @@ Partial Public Class Form2
     ''' Closing is vetoed whenever the user picks Cancel, or picks Yes but the save leaves
     ''' SavedChanges False. Other forms are closed only once the close goes ahead.
     ''' </summary>
-    Private Sub Form2_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form2_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Dim cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
@@ -139,7 +139,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub Form2_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Form2_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
 
         On Error Resume Next
 

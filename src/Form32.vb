@@ -457,7 +457,9 @@ EdgeErr:
                         SendKeys.SendWait(CopyPasteKey)  ' Paste into Current Cell
                     End If
                     DoWait(100)
-                ElseIf UCase(Ty) = "USER_LINK" Then
+                ElseIf UCase(Ty) = "WAITFORREFRESH" Then
+                    If Len(Form2.Grid1.Cell(RowNo, j).Text) > 0 Then DoWaitForRefresh()
+                ElseIf UCase(Ty) = "USER LINK" Then
                     If Len(Form2.Grid1.Cell(RowNo, j).Text) > 0 Then
                         If UCase(Form2.Grid1.Cell(RowNo, j).Text) = "GOBACK" Then
                             fff.Navigate.Back()
@@ -761,6 +763,23 @@ NoMore:
 		StepModeFrm.Label3.Text = "Next Cell Type :" & NxtCelType
 		StepModeFrm.Label4.Text = "Next Cell Data :" & NxtCellData
 		StepModeFrm.ShowDialog()
+	End Sub
+
+	''' <summary>
+	''' "*MC(x,y)" clicks the left and "*MR(x,y)" the right button at screen point x,y, on the page
+	''' the browser shows there: the point is moved into the page by the place of its window.
+	''' </summary>
+	Private Sub ProcessMouseClick(ByVal Cmd As String)
+		Dim XY() As String = Split(Mid(Cmd, 5, Len(Cmd) - 5), ",")
+		Dim PageAt As Object = fff.ExecuteScript("return [window.screenX + (window.outerWidth - window.innerWidth) / 2, window.screenY + window.outerHeight - window.innerHeight];")
+		Dim Act As New Interactions.Actions(fff.WrappedDriver)
+		Act.MoveToLocation(CInt(XY(0)) - CInt(PageAt(0)), CInt(XY(1)) - CInt(PageAt(1)))
+		If UCase(Mid(Cmd, 3, 1)) = "R" Then
+			Act.ContextClick()
+		Else
+			Act.Click()
+		End If
+		Act.Perform()
 	End Sub
 
 	Private Sub WTimer_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles WTimer.Tick

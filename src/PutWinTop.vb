@@ -5,7 +5,7 @@ Public Const HWND_TOPMOST As Short = -1
 Public Const HWND_NOTOPMOST As Short = -2
 Public Const SWP_SHOWWINDOW As Int32 = &H40
 Public Const SWP_NOACTIVATE As Int32 = &H10
-Private Const SW_SHOWNORMAL As Short = 1
+Public Const SW_SHOWNORMAL As Short = 1
 Public Declare Function SetWindowPos Lib "user32" (ByVal hWnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 Public Declare Function ShowWindow Lib "user32" (ByVal hWnd As Integer, ByVal nCmdShow As Integer) As Integer
 ''' <summary>

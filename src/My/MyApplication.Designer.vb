@@ -13,7 +13,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.DriverForm
+            Me.MainForm = My.Forms.frmSplash
         End Sub
     End Class
 End Namespace

@@ -1,0 +1,176 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' What the tests share: one UI thread that runs every test body (the program's forms live on
+''' it), the program's own default form instances, and answers to the dialogs the program opens.
+''' </summary>
+Module TestSupport
+
+    Private UiThread As Thread
+    Private Marshal As Form
+    Private WithEvents Poll As System.Windows.Forms.Timer
+    Private ReadOnly Pending As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+
+    ''' <summary>Texts of the message boxes shown since the last Reset.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    Public ReadOnly Property Form2 As Global.HDLNet.Form2
+        Get
+            Return Global.HDLNet.My.MyProject.Forms.Form2
+        End Get
+    End Property
+
+    Public ReadOnly Property Grid As FlexCell.Grid
+        Get
+            Return Form2.Grid1
+        End Get
+    End Property
+
+    ''' <summary>Runs Body on the UI thread and rethrows what it throws; gives up after TimeoutSec.</summary>
+    Public Sub RunUi(Body As Action, Optional TimeoutSec As Integer = 120)
+        If UiThread Is Nothing Then
+            Dim Ready As New ManualResetEvent(False)
+            UiThread = New Thread(Sub()
+                                      Marshal = New Form()
+                                      Dim Made As IntPtr = Marshal.Handle
+                                      Poll = New System.Windows.Forms.Timer With {.Interval = 100}
+                                      Poll.Start()
+                                      Ready.Set()
+                                      Application.Run()
+                                  End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+            Ready.WaitOne()
+        End If
+        Dim Failure As ExceptionDispatchInfo = Nothing
+        Dim Call_ As IAsyncResult = Marshal.BeginInvoke(Sub()
+                                                           Try
+                                                               Body()
+                                                           Catch ex As Exception
+                                                               Failure = ExceptionDispatchInfo.Capture(ex)
+                                                           End Try
+                                                       End Sub)
+        If Not Call_.AsyncWaitHandle.WaitOne(TimeoutSec * 1000) Then
+            Throw New TimeoutException("The program did not return within " & TimeoutSec & " s; open: " & String.Join(", ", OpenFormTexts()))
+        End If
+        If Failure IsNot Nothing Then Failure.Throw()
+    End Sub
+
+    Private Function OpenFormTexts() As String()
+        Return Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & " '" & f.Text & "'").ToArray()
+    End Function
+
+    ''' <summary>When a form that Match accepts is shown, Act runs on it once (in its modal loop too).</summary>
+    Public Sub WhenShown(Match As Func(Of Form, Boolean), Act As Action(Of Form))
+        Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Match, Act))
+    End Sub
+
+    Public Sub WhenShown(Of T As Form)(Act As Action(Of T))
+        WhenShown(Function(f) TypeOf f Is T, Sub(f) Act(CType(f, T)))
+    End Sub
+
+    ''' <summary>Answers the next message box with Answer.</summary>
+    Public Sub AnswerMsgBox(Answer As DialogResult)
+        WhenShown(AddressOf IsMessageBox, Sub(f)
+                                               Messages.Add(MessageText(f))
+                                               f.DialogResult = Answer
+                                           End Sub)
+    End Sub
+
+    ''' <summary>Types FilePath into the next open or save dialog and presses its OK button.</summary>
+    Public Sub AnswerFileDialog(FilePath As String)
+        WhenShown(Function(f) f.GetType().Name = "DialogForm", Sub(f)
+                                                                    Dim NameBox As ComboBox = f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                                    NameBox.Text = FilePath
+                                                                    f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                                                                End Sub)
+    End Sub
+
+    Private Function IsMessageBox(f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
+    Private Function MessageText(f As Form) As String
+        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Visible Then Continue For
+            If Pending.Count > 0 AndAlso Pending.Peek().Key(f) Then
+                Pending.Dequeue().Value.Invoke(f)
+                Exit For
+            ElseIf IsMessageBox(f) Then
+                ' A message box nobody expected is noted and closed, so a test fails instead of hanging.
+                Messages.Add("(unexpected) " & MessageText(f))
+                f.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Pumps messages until Done gives True or TimeoutMs pass; returns Done().</summary>
+    Public Function WaitFor(Done As Func(Of Boolean), Optional TimeoutMs As Integer = 10000) As Boolean
+        Dim Until As Date = Now.AddMilliseconds(TimeoutMs)
+        While Not Done() AndAlso Now < Until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return Done()
+    End Function
+
+    ''' <summary>
+    ''' Shows Form2 as the program does after its start, with a new blank document laid out by
+    ''' InitGrid, no file, no URL, nothing unsaved, and no dialogs pending.
+    ''' </summary>
+    Public Sub FreshForm2()
+        Pending.Clear()
+        Messages.Clear()
+        Global.HDLNet.Main.CommandPassed = False
+        If Global.HDLNet.My.MySettings.Default.BrowChoice <> "N" Then Global.HDLNet.My.MySettings.Default.BrowChoice = "N"
+        Form2.Show()
+        Grid.NewFile()
+        Global.HDLNet.Main.InitGrid()
+        Form2.FileName = ""
+        Form2.SavedChanges = True
+        Global.HDLNet.Main.FrmURL = ""
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Selects the cells from (Row1, Col1) to (Row2, Col2) as a user drags over them; (Row1, Col1) becomes the active cell.</summary>
+    Public Sub SelectCells(Row1 As Integer, Col1 As Integer, Optional Row2 As Integer = -1, Optional Col2 As Integer = -1)
+        Dim View As DataGridView = CType(Grid.Controls(0), DataGridView)
+        If Row2 < 0 Then Row2 = Row1
+        If Col2 < 0 Then Col2 = Col1
+        View.CurrentCell = View(Col1, Row1)
+        View.ClearSelection()
+        For r As Integer = Row1 To Row2
+            For c As Integer = Col1 To Col2
+                View(c, r).Selected = True
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Writes a document column as the capture lays it out: rows 0..5 and the given data rows from row 6.</summary>
+    Public Sub PutColumn(Col As Integer, Tag As String, Type As String, Id As String, Values As String())
+        If Grid.Cols <= Col Then Grid.Cols = Col + 1
+        Grid.Cell(0, Col).Text = Tag
+        Grid.Cell(1, Col).Text = Type
+        Grid.Cell(2, Col).Text = Id
+        Grid.Cell(3, Col).Text = Id
+        Grid.Cell(4, Col).Text = Id
+        Grid.Cell(5, Col).Text = ""
+        For i As Integer = 0 To Values.Length - 1
+            Grid.Cell(6 + i, Col).Text = Values(i)
+        Next
+    End Sub
+
+    Public Function TempFile(Name As String) As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "hdltests")
+        Directory.CreateDirectory(Folder)
+        Return Path.Combine(Folder, Name)
+    End Function
+
+End Module
