@@ -8,7 +8,7 @@ Public Class UpdDrvManually
 
         Dim ChromeVer As String = ""
         ChromeVer = UpdChromeFrm.GetChromeVersion
-        If ChromeVer = "Not Found" Then
+        If ChromeVer = "Not found" Then
 
             Label2.Text = "Unable to verify the current Chrome Browser version."
         Else
@@ -22,7 +22,7 @@ Public Class UpdDrvManually
         Dim EdgeVer As String = ""
         EdgeVer = UpdEdgeDriver.GetEdgeVersion
 
-        If EdgeVer = "Not Found" Then
+        If EdgeVer = "Not found" Then
 
             Label3.Text = "Unable to verify the current MS Edge browser version"
 

@@ -24,7 +24,10 @@ Public Class StartTests
         RunUi(Sub()
                   Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
                   Dim Before As String = Settings.HDLBrowser
-                  If Application.OpenForms.OfType(Of Form2).Any() Then Form2.Close()
+                  If Application.OpenForms.OfType(Of Form2).Any() Then
+                      Form2.SavedChanges = True
+                      Form2.Close()
+                  End If
                   Settings.BrowChoice = "Y"
                   Main.CommandPassed = False
                   WhenShown(Of PrefBrowser)(Sub(f)
