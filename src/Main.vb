@@ -109,10 +109,16 @@ Module Main
     ''' </summary>
     Public Function ShellExecute(ByVal hWnd As Integer, ByVal Operation As String, ByVal File As String, ByVal Parameters As String, ByVal Directory As String, ByVal ShowCmd As Integer) As Integer
         Try
-            Dim Info As New ProcessStartInfo(File, Parameters)
-            Info.UseShellExecute = True
+            Dim Info As ProcessStartInfo
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Linux desktops open documents and addresses with xdg-open.
+                Info = New ProcessStartInfo("xdg-open", """" & File & """")
+            Else
+                Info = New ProcessStartInfo(File, Parameters)
+                Info.UseShellExecute = True
+                Info.Verb = Operation
+            End If
             Info.WorkingDirectory = Directory
-            Info.Verb = Operation
             Process.Start(Info)
             Return 42
         Catch ex As Exception

@@ -66,4 +66,54 @@ Public Class StartTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UnhandledErrorShowsItsMessageAndEnds()
+        Dim Child As New ProcessStartInfo("mono", """" & GetType(StartTests).Assembly.Location & """ unhandled-error") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using Run As Process = Process.Start(Child)
+            Dim Said As String = Run.StandardOutput.ReadToEnd()
+            Assert.True(Run.WaitForExit(60000))
+            Assert.Equal(0, Run.ExitCode)
+            Assert.Contains("We are Sorry, HTML Data Loader has encountered an error", Said)
+            Assert.Contains("failed while loading", Said)
+            Assert.Contains("Application will now terminate", Said)
+        End Using
+    End Sub
+
+End Class
+
+''' <summary>
+''' The process that UnhandledErrorShowsItsMessageAndEnds starts: the program's application
+''' framework with a main form that fails while it loads. Its message box is printed and answered.
+''' </summary>
+Friend Class ChildProcess
+    Shared Sub Main(Args As String())
+        If Args.Length = 0 OrElse Args(0) <> "unhandled-error" Then Return
+        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Answer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If f.GetType().Name = "MessageBoxForm" Then
+                                            Console.WriteLine(MessageText(f))
+                                            f.DialogResult = DialogResult.OK
+                                        End If
+                                    Next
+                                End Sub
+        Answer.Start()
+        Call New FailingStart().Run(Args)
+    End Sub
+End Class
+
+Friend Class FailingStart
+    Inherits Global.HDLNet.My.MyApplication
+
+    Protected Overrides Sub OnCreateMainForm()
+        MainForm = New FailingForm()
+    End Sub
+End Class
+
+Friend Class FailingForm
+    Inherits Form
+
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        Throw New InvalidOperationException("failed while loading")
+    End Sub
 End Class

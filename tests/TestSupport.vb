@@ -16,6 +16,31 @@ Module TestSupport
     ''' <summary>Texts of the message boxes shown since the last Reset.</summary>
     Public ReadOnly Messages As New List(Of String)
 
+    ''' <summary>The file that lists what the program handed to xdg-open, one line each.</summary>
+    Public ReadOnly OpenedList As String = TempFile("opened.txt")
+
+    ''' <summary>
+    ''' Puts an xdg-open first on the PATH that only notes what it was asked to open, so the
+    ''' program's links and help are seen without a desktop opening them.
+    ''' </summary>
+    Private Sub NoteWhatIsOpened()
+        Dim Folder As String = Path.GetDirectoryName(OpenedList)
+        File.WriteAllText(Path.Combine(Folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & OpenedList & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(Folder, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        File.Delete(OpenedList)
+    End Sub
+
+    ''' <summary>What the program has opened through the shell so far.</summary>
+    Public Function Opened() As String
+        Dim Until As Date = Now.AddSeconds(5)
+        While Not File.Exists(OpenedList) AndAlso Now < Until
+            Thread.Sleep(50)
+        End While
+        Thread.Sleep(100)
+        Return If(File.Exists(OpenedList), File.ReadAllText(OpenedList), "")
+    End Function
+
     Public ReadOnly Property Form2 As Global.HDLNet.Form2
         Get
             Return Global.HDLNet.My.MyProject.Forms.Form2
@@ -31,6 +56,7 @@ Module TestSupport
     ''' <summary>Runs Body on the UI thread and rethrows what it throws; gives up after TimeoutSec.</summary>
     Public Sub RunUi(Body As Action, Optional TimeoutSec As Integer = 120)
         If UiThread Is Nothing Then
+            NoteWhatIsOpened()
             Dim Ready As New ManualResetEvent(False)
             UiThread = New Thread(Sub()
                                       Marshal = New Form()
@@ -93,7 +119,7 @@ Module TestSupport
         Return f.GetType().Name = "MessageBoxForm"
     End Function
 
-    Private Function MessageText(f As Form) As String
+    Public Function MessageText(f As Form) As String
         Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
@@ -168,7 +194,7 @@ Module TestSupport
     End Sub
 
     Public Function TempFile(Name As String) As String
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "hdltests")
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "hdltests-" & Environment.UserName)
         Directory.CreateDirectory(Folder)
         Return Path.Combine(Folder, Name)
     End Function
