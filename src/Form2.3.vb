@@ -224,6 +224,7 @@ mExport_Error:
         End If
     End Sub
     Public Sub mGoBack_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mGoBack.Click
+        Grid1.SaveFile((TempPath + "\tmphdl.cel"))
         ' With one fixed row or fewer, the grid is initialised before the column is inserted.
         If Grid1.FixedRows <= 1 Then InitGrid()
         Grid1.Selection.InsertCols()
@@ -239,6 +240,7 @@ mExport_Error:
 
     End Sub
     Public Sub mGoForwardLink_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mGoForwardLink.Click
+        Grid1.SaveFile((TempPath + "\tmphdl.cel"))
         If Grid1.FixedRows <= 1 Then InitGrid()
         Grid1.Selection.InsertCols()
         UnSetLockCol()
@@ -321,7 +323,7 @@ mExport_Error:
     End Sub
     Public Sub mMouseClick_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mMouseClick.Click
         On Error GoTo MouseClick_Error
-        Grid1.SaveFile((TempPath + "\tmp.cel"))
+        Grid1.SaveFile((TempPath + "\tmphdl.cel"))
         If Grid1.FixedRows <= 1 Then InitGrid()
         Grid1.Selection.InsertCols()
         UnSetLockCol()

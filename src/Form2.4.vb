@@ -301,9 +301,9 @@ Err_Handler:
             Next
 
         ElseIf Direction = "U" Then
-            ' "U" and "L" run down to index 1, so they also overwrite the header rows or the first
-            ' column.
-            For J = Curr_Row To 1 Step -1
+            ' "U" runs up to the first data row, so the header rows keep the column's layout; "L"
+            ' runs to column 1.
+            For J = Curr_Row To Grid1.FixedRows Step -1
                 Grid1.Cell(J, Curr_Col).Text = Txt
                 Grid1.Cell(J, Curr_Col).BackColor = Grid1.Cell(6, Curr_Col).BackColor
                 Grid1.Cell(J, Curr_Col).ForeColor = Grid1.Cell(Curr_Row, Curr_Col).ForeColor
@@ -374,7 +374,7 @@ Err_Handler:
 
 
             'Set the value for all rows between current & the last row
-            For J = Curr_Row To LastN
+            For J = Curr_Row To Math.Max(LastN, Curr_Row)
                 Grid1.Cell(J, Curr_Col).Text = Txt
                 Grid1.Cell(J, Curr_Col).BackColor = Grid1.Cell(Curr_Row, Curr_Col).BackColor
                 Grid1.Cell(J, Curr_Col).ForeColor = Grid1.Cell(Curr_Row, Curr_Col).ForeColor

@@ -27,15 +27,18 @@ Public Class BrowserTests
     End Function
 
     ''' <summary>Presses Load, waits for the page, presses Start and answers the loading options with Options.</summary>
-    Private Shared Function LoadRows(Options As Action(Of LoadingOptions)) As Form32
+    Private Shared Function LoadRows(Options As Action(Of LoadingOptions), Optional Then_ As Action = Nothing) As Form32
         Form2.LoadBtn.PerformClick()
         Dim Loader As Form32 = Global.HDLNet.My.MyProject.Forms.Form32
         Assert.True(WaitFor(Function() Loader.LogTxt.Text.Contains("Finish Loading HTML Page"), 60000), Loader.LogTxt.Text & String.Join(" | ", Messages))
         WhenShown(Of LoadingOptions)(Sub(f)
                                          f.TryTime.Text = "1"
+                                         f.StepModeChk.Checked = False
+                                         f.NavChk.Checked = True
                                          Options(f)
                                          f.OKBtn.PerformClick()
                                      End Sub)
+        If Then_ IsNot Nothing Then Then_()
         Loader.StartBtn.PerformClick()
         Return Loader
     End Function
@@ -66,6 +69,109 @@ Public Class BrowserTests
                       Assert.DoesNotContain("newsletter", Received)
                   Finally
                       Settings.SkipBlank = "N"
+                      Loader.Close()
+                  End Try
+              End Sub, 300)
+    End Sub
+
+    Private Shared Function Recorder() As Form1
+        Return Global.HDLNet.My.MyProject.Forms.Form1
+    End Function
+
+    <Fact>
+    Public Sub CaptureWritesOneColumnPerFieldOfThePage()
+        RunUi(Sub()
+                  FreshForm2()
+                  Form2.CapBtn.PerformClick()
+                  Assert.True(Main.BrowserStartedSuccessfully, String.Join(" | ", Messages))
+                  Dim Browser As IWebDriver = CType(GetType(Form1).GetField("ff", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Recorder()), IWebDriver)
+                  Browser.Navigate().GoToUrl(Page)
+                  Recorder().CaptureBtn.PerformClick()
+                  Assert.Equal(Page, Main.FrmURL)
+                  Assert.Equal("URL:" & Main.FrmURL, Form2.Label1.Text)
+                  Assert.False(Form2.SavedChanges)
+                  Dim Ids As String() = Enumerable.Range(1, 9).Select(Function(c) Grid.Cell(2, c).Text).ToArray()
+                  Assert.Equal({"firstname", "lastname", "email", "password", "comments", "country", "contact_email", "newsletter", "submit1"}, Ids)
+                  Assert.Equal({"Text", "Text", "Text", "Password", "TextArea", "Select", "Radio", "Checkbox", "Submit"}, Enumerable.Range(1, 9).Select(Function(c) Grid.Cell(1, c).Text).ToArray())
+                  Assert.Equal("contact", Grid.Cell(3, 7).Text)
+                  Assert.Equal({"Email", "Phone", "Mail"}, Grid.ComboBox(7).Items.ToArray())
+                  Assert.Contains("Canada", Grid.ComboBox(6).Items)
+                  Assert.Equal(FlexCell.CellTypeEnum.CheckBox, Grid.Column(8).CellType)
+                  Assert.Equal("//*[@id='country']", Grid.Cell(5, 6).Text)
+              End Sub, 180)
+    End Sub
+
+    <Fact>
+    Public Sub CaptureMissingItemsInsertsOnlyTheNewField()
+        RunUi(Sub()
+                  FreshForm2()
+                  Dim Ids As String() = {"firstname", "lastname", "password", "comments", "country", "contact", "newsletter", "submit1"}
+                  For i As Integer = 0 To Ids.Length - 1
+                      PutColumn(i + 1, "INPUT", "Text", Ids(i), {})
+                  Next
+                  Dim Before As Integer = Grid.Cols
+                  Main.FrmURL = Page
+                  SelectCells(6, 3)
+                  Form2.mCaptureMissingItems_Click(Form2.mCaptureMissingItems, EventArgs.Empty)
+                  Assert.True(Main.BrowserStartedSuccessfully, String.Join(" | ", Messages))
+                  Recorder().CaptureBtn.PerformClick()
+                  Assert.Equal(Before + 1, Grid.Cols)
+                  Assert.Equal({"lastname", "email", "password"}, {Grid.Cell(2, 2).Text, Grid.Cell(2, 3).Text, Grid.Cell(2, 4).Text})
+                  Assert.False(Main.InsertMissingFields)
+              End Sub, 180)
+    End Sub
+
+    <Fact>
+    Public Sub StepModeStopsAfterEachCellUntilCancelled()
+        RunUi(Sub()
+                  FreshForm2()
+                  PutIndexDocument({"Ann", "pw1", "first", "Canada", "Phone", "1"})
+                  Dim Steps As New List(Of String)
+                  Dim Loader As Form32 = LoadRows(Sub(f) f.StepModeChk.Checked = True,
+                                                  Sub()
+                                                      WhenShown(Of StepModeFrm)(Sub(f)
+                                                                                    Steps.Add(f.Label1.Text & " / " & f.Label3.Text)
+                                                                                    f.Nxt.PerformClick()
+                                                                                End Sub)
+                                                      WhenShown(Of StepModeFrm)(Sub(f)
+                                                                                    Steps.Add(f.Label1.Text & " / " & f.Label3.Text)
+                                                                                    f.Cncl.PerformClick()
+                                                                                End Sub)
+                                                  End Sub)
+                  Try
+                      Assert.Equal({"Last Cell Type :Text / Next Cell Type :Password", "Last Cell Type :Password / Next Cell Type :TextArea"}, Steps)
+                      Assert.Equal("Ann", Driver(Loader).FindElement(By.Id("firstname")).GetAttribute("value"))
+                      Assert.Equal("", Driver(Loader).FindElement(By.Id("comments")).GetAttribute("value"))
+                      Assert.Contains("Cancelled Loading", Loader.LogTxt.Text)
+                      Assert.NotEqual(Main.RowSuccColor, Grid.Cell(6, 1).BackColor)
+                  Finally
+                      AnswerMsgBox(DialogResult.Yes)
+                      Loader.Close()
+                  End Try
+              End Sub, 300)
+    End Sub
+
+    <Fact>
+    Public Sub LoadedRowsAreSkippedAndTheTrialStopsAtItsRowLimit()
+        RunUi(Sub()
+                  FreshForm2()
+                  PutColumn(1, "INPUT", "Text", "firstname", Enumerable.Range(1, 27).Select(Function(i) "Name" & i).ToArray())
+                  Main.FrmURL = Page
+                  SelectCells(6, 1)
+                  Form2.mMarkRowLoaded_Click(Form2.mMarkRowLoaded, EventArgs.Empty)
+                  Dim Loader As Form32 = LoadRows(Sub(f)
+                                                      f.NavChk.Checked = False
+                                                      f.SL1.Value = 10
+                                                  End Sub,
+                                                  Sub() AnswerMsgBox(DialogResult.OK))
+                  Try
+                      Assert.Equal(Main.HDLLimitMsg, Messages.Single())
+                      Assert.Contains("1 Rows skipped because they were already loaded", Loader.LogTxt.Text)
+                      Assert.Contains("Successfully Loaded 24 Rows", Loader.LogTxt.Text)
+                      Assert.Equal(Main.RowSuccColor, Grid.Cell(30, 1).BackColor)
+                      Assert.NotEqual(Main.RowSuccColor, Grid.Cell(31, 1).BackColor)
+                      Assert.Equal("Name25", Driver(Loader).FindElement(By.Id("firstname")).GetAttribute("value"))
+                  Finally
                       Loader.Close()
                   End Try
               End Sub, 300)

@@ -11,7 +11,7 @@ Module TestSupport
     Private UiThread As Thread
     Private Marshal As Form
     Private WithEvents Poll As System.Windows.Forms.Timer
-    Private ReadOnly Pending As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private ReadOnly Pending As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
 
     ''' <summary>Texts of the message boxes shown since the last Reset.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -53,7 +53,7 @@ Module TestSupport
         End Get
     End Property
 
-    ''' <summary>Runs Body on the UI thread and rethrows what it throws; gives up after TimeoutSec.</summary>
+    ''' <summary>Runs Body on the UI thread, with no answers pending and no messages noted, and rethrows what it throws; gives up after TimeoutSec.</summary>
     Public Sub RunUi(Body As Action, Optional TimeoutSec As Integer = 120)
         If UiThread Is Nothing Then
             NoteWhatIsOpened()
@@ -73,6 +73,8 @@ Module TestSupport
         End If
         Dim Failure As ExceptionDispatchInfo = Nothing
         Dim Call_ As IAsyncResult = Marshal.BeginInvoke(Sub()
+                                                           Pending.Clear()
+                                                           Messages.Clear()
                                                            Try
                                                                Body()
                                                            Catch ex As Exception
@@ -89,9 +91,9 @@ Module TestSupport
         Return Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & " '" & f.Text & "'").ToArray()
     End Function
 
-    ''' <summary>When a form that Match accepts is shown, Act runs on it once (in its modal loop too).</summary>
+    ''' <summary>When a form that Match accepts is shown, Act runs on it once (in its modal loop too); answers are taken in the order given.</summary>
     Public Sub WhenShown(Match As Func(Of Form, Boolean), Act As Action(Of Form))
-        Pending.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Match, Act))
+        Pending.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Match, Act))
     End Sub
 
     Public Sub WhenShown(Of T As Form)(Act As Action(Of T))
@@ -126,8 +128,15 @@ Module TestSupport
     Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Visible Then Continue For
-            If Pending.Count > 0 AndAlso Pending.Peek().Key(f) Then
-                Pending.Dequeue().Value.Invoke(f)
+            If Pending.Count > 0 AndAlso Pending(0).Key(f) Then
+                Dim Answer = Pending(0)
+                Pending.RemoveAt(0)
+                If IsMessageBox(f) Then
+                    Answer.Value.Invoke(f)
+                Else
+                    ' Run after this tick, so a dialog that the answer opens is answered too.
+                    f.BeginInvoke(Answer.Value, f)
+                End If
                 Exit For
             ElseIf IsMessageBox(f) Then
                 ' A message box nobody expected is noted and closed, so a test fails instead of hanging.
