@@ -177,4 +177,28 @@ Public Class BrowserTests
               End Sub, 300)
     End Sub
 
+    <Fact>
+    Public Sub DemoPlaysItsDocumentAgainstTheIndexPage()
+        RunUi(Sub()
+                  FreshForm2()
+                  WhenShown(Of DemoFrm)(Sub(f)
+                                            f.Demo2Opt.Checked = True
+                                            f.OKBtn.PerformClick()
+                                        End Sub)
+                  Form2.DemoBtn.PerformClick()
+                  Dim Loader As Form32 = Global.HDLNet.My.MyProject.Forms.Form32
+                  Try
+                      Assert.True(WaitFor(Function() Loader.Lb1.Text = "Finish Loading", 120000), Loader.LogTxt.Text & String.Join(" | ", Messages))
+                      Assert.EndsWith("demo2.hdl2", Form2.FileName, StringComparison.OrdinalIgnoreCase)
+                      Assert.Equal({Main.RowSuccColor, Main.RowSuccColor, Main.RowSuccColor}, {Grid.Cell(6, 1).BackColor, Grid.Cell(7, 1).BackColor, Grid.Cell(8, 1).BackColor})
+                      Dim Received As String = Driver(Loader).FindElement(By.Id("received")).Text
+                      Assert.Contains("country = United Kingdom", Received)
+                      Assert.Contains("contact = Mail", Received)
+                      Assert.Contains("newsletter = Yes", Received)
+                  Finally
+                      Loader.Close()
+                  End Try
+              End Sub, 300)
+    End Sub
+
 End Class

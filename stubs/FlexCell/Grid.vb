@@ -930,19 +930,6 @@ Namespace FlexCell
             OnMouseUp(New MouseEventArgs(e.Button, e.Clicks, e.X + dgv.Left, e.Y + dgv.Top, e.Delta))
         End Sub
 
-        Private Sub dgv_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgv.KeyDown
-            ' Delete empties the selected editable cells
-            If e.KeyCode = Keys.Delete AndAlso e.Modifiers = Keys.None AndAlso Not dgv.IsCurrentCellInEditMode Then
-                Dim s As Selection = Selection
-                For r As Integer = s.FirstRow To s.LastRow
-                    For c As Integer = s.FirstCol To s.LastCol
-                        If Not IsFixed(r, c) AndAlso Not colInfo(c).Locked AndAlso SetText(r, c, "") Then RaiseCellChange(r, c)
-                    Next
-                Next
-                e.Handled = True
-            End If
-        End Sub
-
         ' ---- selection as the view has it ----
 
         Friend Sub GetActive(ByRef row As Integer, ByRef col As Integer)
