@@ -201,4 +201,27 @@ Public Class BrowserTests
               End Sub, 300)
     End Sub
 
+    <Fact>
+    Public Sub MouseClickColumnClicksThePageAtItsScreenPoint()
+        RunUi(Sub()
+                  FreshForm2()
+                  PutColumn(1, "", "MouseClick", "", {"*MC(0,0)"})
+                  Main.FrmURL = Page
+                  Dim Loader As Form32 = LoadRows(Sub(f)
+                                                  End Sub,
+                                                  Sub()
+                                                      Dim At As Object = CType(Driver(Global.HDLNet.My.MyProject.Forms.Form32), IJavaScriptExecutor).ExecuteScript(
+                                                          "var r = document.getElementById('newsletter').getBoundingClientRect();" &
+                                                          "return [Math.round(window.screenX + (window.outerWidth - window.innerWidth) / 2 + r.left + r.width / 2), Math.round(window.screenY + window.outerHeight - window.innerHeight + r.top + r.height / 2)];")
+                                                      Grid.Cell(6, 1).Text = "*MC(" & At(0) & "," & At(1) & ")"
+                                                  End Sub)
+                  Try
+                      Assert.Contains("Successfully Loaded 1 Rows", Loader.LogTxt.Text)
+                      Assert.True(Driver(Loader).FindElement(By.Id("newsletter")).Selected)
+                  Finally
+                      Loader.Close()
+                  End Try
+              End Sub, 300)
+    End Sub
+
 End Class
