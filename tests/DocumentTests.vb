@@ -3,17 +3,6 @@ Imports HDLNet
 ''' <summary>Jobs 5 to 8: open, save, export and import a document, through Form2's File menu.</summary>
 Public Class DocumentTests
 
-    ''' <summary>Every cell's text and colours, with the grid's size, as one list to compare.</summary>
-    Private Function Snapshot() As List(Of String)
-        Dim Cells As New List(Of String) From {Grid.Rows & "x" & Grid.Cols}
-        For r As Integer = 0 To Grid.Rows - 1
-            For c As Integer = 0 To Grid.Cols - 1
-                Cells.Add(r & "," & c & ":" & Grid.Cell(r, c).Text & "|" & Grid.Cell(r, c).BackColor.ToArgb() & "|" & Grid.Cell(r, c).ForeColor.ToArgb())
-            Next
-        Next
-        Return Cells
-    End Function
-
     ''' <summary>Writes a document file as a saved one looks: Corner in cell (0,0), two columns, then the four trailer rows.</summary>
     Private Function WriteDocument(Name As String, Corner As String) As Integer
         FreshForm2()

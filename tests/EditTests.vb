@@ -7,17 +7,6 @@ Public Class EditTests
     Private ReadOnly Green As Color = Color.FromArgb(198, 255, 198)
     Private ReadOnly Gray As Color = Color.FromArgb(225, 225, 225)
 
-    ''' <summary>Every cell's text and colours, with the grid's size, as one list to compare.</summary>
-    Private Function Snapshot() As List(Of String)
-        Dim Cells As New List(Of String) From {Grid.Rows & "x" & Grid.Cols}
-        For r As Integer = 0 To Grid.Rows - 1
-            For c As Integer = 0 To Grid.Cols - 1
-                Cells.Add(r & "," & c & ":" & Grid.Cell(r, c).Text & "|" & Grid.Cell(r, c).BackColor.ToArgb() & "|" & Grid.Cell(r, c).ForeColor.ToArgb())
-            Next
-        Next
-        Return Cells
-    End Function
-
     ''' <summary>Selects (Row1, Col1)-(Row2, Col2) with (ActiveRow, ActiveCol) as the active cell.</summary>
     Private Sub SelectFrom(ActiveRow As Integer, ActiveCol As Integer, Row1 As Integer, Col1 As Integer, Row2 As Integer, Col2 As Integer)
         Dim View As DataGridView = CType(Grid.Controls(0), DataGridView)

@@ -202,6 +202,17 @@ Module TestSupport
         Next
     End Sub
 
+    ''' <summary>Every cell of Form2's grid with its text and colours, and the grid's shape.</summary>
+    Public Function Snapshot() As List(Of String)
+        Dim Cells As New List(Of String) From {Grid.Rows & "x" & Grid.Cols}
+        For r As Integer = 0 To Grid.Rows - 1
+            For c As Integer = 0 To Grid.Cols - 1
+                Cells.Add(r & "," & c & ":" & Grid.Cell(r, c).Text & "|" & Grid.Cell(r, c).BackColor.ToArgb() & "|" & Grid.Cell(r, c).ForeColor.ToArgb())
+            Next
+        Next
+        Return Cells
+    End Function
+
     Public Function TempFile(Name As String) As String
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "hdltests-" & Environment.UserName)
         Directory.CreateDirectory(Folder)
