@@ -828,16 +828,20 @@ Namespace FlexCell
         End Sub
 
         Private Sub dgv_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles dgv.CellPainting
-            ' Text cells draw their own text: Mono's view drops a line that is a little taller than the cell
-            ' and does not show every font; everything else is painted by the view as usual.
+            ' Text and combo box cells draw their own text: Mono's view drops a line that is a little taller
+            ' than the cell, does not show every font, and shows no text in a combo box cell (its drop-down
+            ' button, part of the same content, is drawn here too); check boxes are painted by the view as usual.
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.RowIndex >= cells.Count OrElse e.ColumnIndex >= nCols Then Return
-            If Not IsFixed(e.RowIndex, e.ColumnIndex) AndAlso colInfo(e.ColumnIndex).CellType <> CellTypeEnum.TextBox Then Return
+            Dim type As CellTypeEnum = If(IsFixed(e.RowIndex, e.ColumnIndex), CellTypeEnum.TextBox, colInfo(e.ColumnIndex).CellType)
+            If type = CellTypeEnum.CheckBox Then Return
             If dgv.IsCurrentCellInEditMode AndAlso dgv.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex) Then Return
             e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim buttonWidth As Integer = If(type = CellTypeEnum.ComboBox, SystemInformation.VerticalScrollBarWidth, 0)
+            If buttonWidth > 0 Then ControlPaint.DrawComboButton(e.Graphics, New Rectangle(e.CellBounds.Right - buttonWidth - 2, e.CellBounds.Y + 2, buttonWidth, e.CellBounds.Height - 5), ButtonState.Normal)
             Dim s As String = TryCast(e.FormattedValue, String)
             If Not String.IsNullOrEmpty(s) Then
                 Dim sel As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
-                Dim rc As New Rectangle(e.CellBounds.X + 2, e.CellBounds.Y, e.CellBounds.Width - 5, e.CellBounds.Height - 1)
+                Dim rc As New Rectangle(e.CellBounds.X + 2, e.CellBounds.Y, e.CellBounds.Width - 5 - buttonWidth, e.CellBounds.Height - 1)
                 TextRenderer.DrawText(e.Graphics, s, e.CellStyle.Font, rc, If(sel, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor), _
                     TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix)
             End If
