@@ -165,6 +165,8 @@ Module TestSupport
         Messages.Clear()
         Global.HDLNet.Main.CommandPassed = False
         If Global.HDLNet.My.MySettings.Default.BrowChoice <> "N" Then Global.HDLNet.My.MySettings.Default.BrowChoice = "N"
+        ' the browser this machine has, whatever an earlier run left in the user's settings
+        If Global.HDLNet.My.MySettings.Default.HDLBrowser <> "CH" Then Global.HDLNet.My.MySettings.Default.HDLBrowser = "CH"
         Form2.Show()
         Grid.NewFile()
         Global.HDLNet.Main.InitGrid()
