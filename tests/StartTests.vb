@@ -46,6 +46,30 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub BrowserAnswerSavesEverySettingAsTheProgramReadsIt()
+        RunUi(Sub()
+                  Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
+                  If Application.OpenForms.OfType(Of Form2).Any() Then
+                      Form2.SavedChanges = True
+                      Form2.Close()
+                  End If
+                  ' a user who has no saved settings yet
+                  For Each Saved As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(p) p.Contains("HDLNet.Tests"))
+                      File.Delete(Saved)
+                  Next
+                  Settings.Reload()
+                  Main.CommandPassed = False
+                  WhenShown(Of PrefBrowser)(Sub(f)
+                                                f.CheckBox1.Checked = False
+                                                f.Button1.PerformClick()
+                                            End Sub)
+                  Form2.Show()
+                  Settings.Reload()
+                  Assert.Equal(New String() {"Y", "Y", "N", "CH"}, New String() {Settings.BrowChoice, Settings.HideBrowWin, Settings.SkipBlank, Settings.HDLBrowser})
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ClosingWithUnsavedChangesAsksFirst()
         RunUi(Sub()
                   FreshForm2()
