@@ -70,6 +70,7 @@ Module TestSupport
             UiThread.IsBackground = True
             UiThread.Start()
             Ready.WaitOne()
+            AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf EndUi
         End If
         Dim Failure As ExceptionDispatchInfo = Nothing
         Dim Call_ As IAsyncResult = Marshal.BeginInvoke(Sub()
@@ -85,6 +86,15 @@ Module TestSupport
             Throw New TimeoutException("The program did not return within " & TimeoutSec & " s; open: " & String.Join(", ", OpenFormTexts()))
         End If
         If Failure IsNot Nothing Then Failure.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Ends the UI thread's message loop before the test domain is unloaded, so that the unload's
+    ''' abort never reaches that thread and the program's handler for unhandled errors.
+    ''' </summary>
+    Private Sub EndUi(sender As Object, e As EventArgs)
+        Marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+        UiThread.Join(30000)
     End Sub
 
     Private Function OpenFormTexts() As String()
