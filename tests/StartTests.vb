@@ -24,17 +24,8 @@ Public Class StartTests
         RunUi(Sub()
                   Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
                   Dim Before As String = Settings.HDLBrowser
-                  If Application.OpenForms.OfType(Of Form2).Any() Then
-                      Form2.SavedChanges = True
-                      Form2.Close()
-                  End If
                   Settings.BrowChoice = "Y"
-                  Main.CommandPassed = False
-                  WhenShown(Of PrefBrowser)(Sub(f)
-                                                f.EdgeButton.Checked = True
-                                                f.Button1.PerformClick()
-                                            End Sub)
-                  Form2.Show()
+                  StartForm2(Sub(f) f.EdgeButton.Checked = True)
                   Try
                       Assert.Equal("EDGE", Settings.HDLBrowser)
                       Assert.Equal("N", Settings.BrowChoice)
@@ -49,24 +40,29 @@ Public Class StartTests
     Public Sub BrowserAnswerSavesEverySettingAsTheProgramReadsIt()
         RunUi(Sub()
                   Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
-                  If Application.OpenForms.OfType(Of Form2).Any() Then
-                      Form2.SavedChanges = True
-                      Form2.Close()
-                  End If
                   ' a user who has no saved settings yet
                   For Each Saved As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(p) p.Contains("HDLNet.Tests"))
                       File.Delete(Saved)
                   Next
                   Settings.Reload()
-                  Main.CommandPassed = False
-                  WhenShown(Of PrefBrowser)(Sub(f)
-                                                f.CheckBox1.Checked = False
-                                                f.Button1.PerformClick()
-                                            End Sub)
-                  Form2.Show()
+                  StartForm2(Sub(f) f.CheckBox1.Checked = False)
                   Settings.Reload()
                   Assert.Equal(New String() {"Y", "Y", "N", "CH"}, New String() {Settings.BrowChoice, Settings.HideBrowWin, Settings.SkipBlank, Settings.HDLBrowser})
               End Sub)
+    End Sub
+
+    ''' <summary>Shows Form2 anew, as at a start with no file passed; the browser question, if it comes, is set by Answer and then answered OK.</summary>
+    Private Sub StartForm2(Answer As Action(Of PrefBrowser))
+        If Application.OpenForms.OfType(Of Form2).Any() Then
+            Form2.SavedChanges = True
+            Form2.Close()
+        End If
+        Main.CommandPassed = False
+        WhenShown(Of PrefBrowser)(Sub(f)
+                                      Answer(f)
+                                      f.Button1.PerformClick()
+                                  End Sub)
+        Form2.Show()
     End Sub
 
     <Fact>
