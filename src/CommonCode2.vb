@@ -34,10 +34,11 @@ Module CommonCode2
             Threading.Thread.Sleep(200)
             Return True
         ElseIf UCase(ItemType) = "RADIO" Then
-            ' The radio path returns before the alert check at the end, so an alert raised by this
-            ' click is left open.
+            ' The radio path returns before the alert check at the end, so it accepts an alert
+            ' raised by this click itself.
             If FindRadioItem(fff, ItemTagName, ItemType, ItemID, ItemName, ItemTitle, ItemXPath, ItemValue, RowNum, ItmEl) Then
                 ItmEl.Click()
+                If isAlertDialogPresent(fff) Then fff.SwitchTo().Alert().Accept()
                 Return True
             Else
                 Return False
@@ -76,7 +77,7 @@ Module CommonCode2
 
             ' just go in the order in the screen
             Try
-                If ItmEl Is Nothing Then       'search through title
+                If ItmEl Is Nothing And Len(ItemTitle) > 0 Then       'search through title
                     ' There is no Exit For, so when several elements share the title the last one
                     ' wins. The value search below works the same way.
                     For Each itm As OpenQA.Selenium.IWebElement In fff.FindElements(OpenQA.Selenium.By.TagName(ItemTagName))
@@ -137,7 +138,7 @@ Module CommonCode2
                 End If
             End Try
             Try
-                If ItmEl Is Nothing Then       'search through href
+                If ItmEl Is Nothing And Len(ItemTitle) > 0 Then       'search through href
                     For Each itm As OpenQA.Selenium.IWebElement In fff.FindElements(OpenQA.Selenium.By.TagName(ItemTagName))
                         If LCase(ItemTitle) = LCase(itm.GetAttribute("href")) Then
                             ItmEl = itm
@@ -186,7 +187,8 @@ Module CommonCode2
                             ' for the click.
                             ItmEl.SendKeys(OpenQA.Selenium.Keys.Enter)
                         Catch ex As Exception
-                            GetAndSetItem = False
+                            ' Any other failed click goes to the outer Catch, which fails the step.
+                            Throw
                         End Try
                     End If
                     ' some checks

@@ -143,10 +143,10 @@ Partial Friend Class Form11
 		C = 0
 		E = True
 		IsFileValid = True
-		' C counts characters without line breaks, and the preview stops once 5000 are read.
-		' Example: 1000-character lines give five lines. Only the first line is passed with Init
-		' True.
-		While Not EOF(TFileNo) And C < 5000
+		' C counts characters without line breaks, and the preview stops once 5000 are read, or
+		' once the first line fails the qualifier check. Example: 1000-character lines give five
+		' lines. Only the first line is passed with Init True.
+		While Not EOF(TFileNo) And C < 5000 And IsFileValid
 			S = LineInput(TFileNo)
 			TextPreview.Text = TextPreview.Text & IIf(Len(TextPreview.Text) = 0, "", vbCrLf) & S
 			C = C + Len(S)
@@ -338,6 +338,12 @@ Partial Friend Class Form11
 			Exit Sub
 		End If
 		
+		If Len(SFormat) = 0 Then
+			MsgBox("Please enter Delimiting Char", MsgBoxStyle.Critical, "Stop")
+			OthChr.Focus()
+			Exit Sub
+		End If
+		
 		If ChkNames.CheckState = System.Windows.Forms.CheckState.Checked Then
 			FirstColLine = True
 		Else
@@ -474,7 +480,7 @@ Partial Friend Class Form11
 				End If
 				D(J) = Mid(Txt, N, K - N)
 				'Check if uses text qualifier to ignore commas within quotes
-				If Strings.Left(D(J), 1) = Main.TextQ Then
+				If Len(Main.TextQ) > 0 And Strings.Left(D(J), 1) = Main.TextQ Then
 					' The closing qualifier must be the last character or be followed directly by
 					' DF. Anything else sets SuccessFlag False and stops parsing the line.
 					K = InStr(N + 1, Txt, Main.TextQ)

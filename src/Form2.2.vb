@@ -128,7 +128,7 @@ Partial Public Class Form2
         If Dir(TempPath & "\tmphdl.cel") <> "" Then Kill(TempPath & "\tmphdl.cel")
 
         Dim fm As Form
-        For Each fm In My.Application.OpenForms
+        For Each fm In My.Application.OpenForms.Cast(Of Form).ToArray()
             ' Handles are compared so this form is skipped while every other open form is closed.
             If fm.Handle <> Me.Handle Then
                 fm.Close()

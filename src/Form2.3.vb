@@ -169,9 +169,9 @@ Partial Public Class Form2
             cdOpen.FileName = Replace(cdOpen.FileName, GetExt(cdOpen.FileName), "csv")
             cdSave.FileName = Replace(cdOpen.FileName, GetExt(cdOpen.FileName), "csv")
         End If
-        cdSave.ShowDialog()
+        If cdSave.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then cdSave.FileName = ""
         cdOpen.FileName = cdSave.FileName
-        ' An empty name after the dialog means nothing is exported.
+        ' A cancelled dialog leaves an empty name, and then nothing is exported.
         If Len(cdOpen.FileName) > 0 Then
             Grid1.ExportToCSV(cdOpen.FileName, False, False)
         End If
@@ -457,9 +457,8 @@ MouseClick_Error:
         'This should not be under tagname
         FrmURL = Grid1.Cell(Grid1.Rows - 1, 1).Text
         DescTBox.Text = Grid1.Cell(Grid1.Rows - 2, 1).Text
-        ' An empty popup cell sets PopupOpt to 3. Any text there leaves the current PopupOpt
-        ' unchanged; the cell's value is not read.
-        PopupOpt = IIf(Len(Grid1.Cell(Grid1.Rows - 3, 1).Text) > 0, PopupOpt, 3)
+        ' An empty popup cell sets PopupOpt to 3; otherwise the cell's value is read.
+        PopupOpt = IIf(Len(Grid1.Cell(Grid1.Rows - 3, 1).Text) > 0, Val(Grid1.Cell(Grid1.Rows - 3, 1).Text), 3)
         ' Anything other than "WB" (in any case) selects "IE", and so does an empty cell.
         If Len(Grid1.Cell(Grid1.Rows - 4, 1).Text) > 0 Then
             If UCase(Grid1.Cell(Grid1.Rows - 4, 1).Text) = "WB" Then

@@ -104,6 +104,7 @@ Partial Public Class Form2
     End Sub
 
     Public Sub mSave_Click(eventSender As Object, eventArgs As EventArgs) Handles mSave.Click
+        Dim TrailerRows As Integer = 0
 
         ' An empty FileName means the grid was never saved, so a plain Save falls through to the
         ' dialog.
@@ -117,14 +118,15 @@ Partial Public Class Form2
             ' description from Rows - 2 and drops four rows, so the order and count must match
             ' there.
             Me.Grid1.Rows = Me.Grid1.Rows + 4
+            TrailerRows = 4
             Me.Grid1.Cell(Me.Grid1.Rows - 1, 1).Text = FrmURL
             Me.Grid1.Cell(Me.Grid1.Rows - 2, 1).Text = Me.DescTBox.Text
             Me.Grid1.Cell(Me.Grid1.Rows - 3, 1).Text = PopupOpt
             Me.Grid1.Cell(Me.Grid1.Rows - 4, 1).Text = G_Wb_IE
             Me.Grid1.SaveFile(Me.FileName)
 
-            ' The trailer rows are removed only after a successful SaveFile, so the grid on screen
-            ' never shows them.
+            ' The trailer rows come out again after SaveFile, here or in Err_Handler when it
+            ' fails, so the grid on screen never shows them.
             Me.Grid1.Rows = Me.Grid1.Rows - 4
             Me.mSave.Enabled = False
             Me.SaveBtn.Enabled = False
@@ -133,6 +135,8 @@ Partial Public Class Form2
         Exit Sub
 
 Err_Handler:
+        ' A failed SaveFile takes the trailer rows back out of the grid.
+        Me.Grid1.Rows = Me.Grid1.Rows - TrailerRows
         Me.SavedChanges = False
         MsgBox(Err.Description)
 
@@ -142,6 +146,7 @@ Err_Handler:
     Public Sub mSaveAs_Click(eventSender As Object, eventArgs As EventArgs) Handles mSaveAs.Click
 
         Dim UserCancel As Boolean
+        Dim TrailerRows As Integer = 0
 
         On Error GoTo Err_Handler
 
@@ -167,6 +172,7 @@ Err_Handler:
         If UserCancel = False Then
             ' Same four-row trailer layout as mSave_Click. Keep the two in step.
             Me.Grid1.Rows = Me.Grid1.Rows + 4
+            TrailerRows = 4
             Me.Grid1.Cell(Me.Grid1.Rows - 1, 1).Text = FrmURL
             Me.Grid1.Cell(Me.Grid1.Rows - 2, 1).Text = Me.DescTBox.Text
             Me.Grid1.Cell(Me.Grid1.Rows - 3, 1).Text = PopupOpt
@@ -184,6 +190,8 @@ Err_Handler:
         Exit Sub
 
 Err_Handler:
+        ' A failed SaveFile takes the trailer rows back out of the grid.
+        Me.Grid1.Rows = Me.Grid1.Rows - TrailerRows
         Me.SavedChanges = False
         If Err.Number = 2 Then 'File does not exist
             UserCancel = True

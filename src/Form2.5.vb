@@ -36,7 +36,7 @@ Partial Public Class Form2
 	Private Sub Grid1_MouseUp(ByVal Sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Grid1.MouseUp
 	   ' Only the right button opens the context menu.
 	   If e.Button = System.Windows.Forms.MouseButtons.Right Then
-	      ContextMenuStrip1.Show(e.X, e.Y)
+	      ContextMenuStrip1.Show(Grid1, e.X, e.Y)
 	   End If
 	End Sub
 	

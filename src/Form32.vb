@@ -140,6 +140,7 @@ ChromeErr:
 		End If
 		If Not (fff Is Nothing) Then
 			fff.Quit()
+			fff = Nothing
 		End If
 		KillConsoleWindow("Chrome")
 
@@ -175,6 +176,7 @@ ChromeErr:
 		CurWinHndl = fff.CurrentWindowHandle
 		Me.TopMost = True
 		Threading.Thread.Sleep(100)
+		Me.TopMost = False
 		Return True
 FFErr: 
 		Me.TopMost = True
@@ -184,6 +186,10 @@ FFErr:
 			MsgBox("Error in starting FireFox browser:" & vbCrLf & Err.Description)
 		End If
 		Me.TopMost = False
+		If Not (fff Is Nothing) Then
+			fff.Quit()
+			fff = Nothing
+		End If
 		KillConsoleWindow("Firefox")
 
 		Return False
@@ -238,6 +244,7 @@ EdgeErr:
 		End If
 		If Not (fff Is Nothing) Then
 			fff.Quit()
+			fff = Nothing
 		End If
 		KillConsoleWindow("Edge")
 		Return False
@@ -571,14 +578,15 @@ CheckRows:
         LogTxt.ScrollToCaret()
         Exit Sub
 ' Browser-gone messages ("browsing context has been discarded", "no such window") resume silently.
-' Other errors are logged with the cell context. Resume Next continues at the statement after the
-' failing one, so the row loop carries on.
+' Other errors are logged with the cell context and mark the row failed. Resume Next continues at
+' the statement after the failing one, so the row loop carries on.
 IEError:
         If InStr(LCase(Err.Description), "browsing context has been discarded") > 0 Then
             Resume Next
         ElseIf InStr(LCase(Err.Description), "no such window") > 0 Then
             Resume Next
         Else
+            ColSuc = False
             HandleLoadErr(j, Erl(), CelTy & ",Type:" & Ty & ", Name:" & Nm & ",Value:" & CurCellText & Err.Description)
         End If
         Resume Next
@@ -791,7 +799,11 @@ NoMore:
 		IsBusy = False
 		FirstTime = True
 		' This captures the page the user navigated to, and CallLoading shows it in the options
-		' dialog. fff must already exist from the Activated setup.
+		' dialog. fff exists only when the Activated setup started the browser.
+		If fff Is Nothing Then
+			MsgBox("The browser is not open. Please click Exit and retry.")
+			Exit Sub
+		End If
 		FinalURL = fff.Url.ToString()
 		FirstTime = False
 		CallLoading()

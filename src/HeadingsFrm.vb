@@ -16,7 +16,7 @@ Friend Class HeadingsFrm
             ' come from row 4 of Form2's grid.
             HeadGrid1.Cell(0, j).Text = Form2.Grid1.Cell(4, j).Text
             HeadGrid1.Cell(1, j).Text = Form2.Grid1.Cell(4, j).Text
-            HeadGrid1.Column(j).Width = Form2.Grid1.Column(4).Width
+            HeadGrid1.Column(j).Width = Form2.Grid1.Column(j).Width
 		Next j
 	End Sub
 	

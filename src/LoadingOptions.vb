@@ -183,9 +183,9 @@ Friend Class LoadingOptions
 
             ' Data rows are numbered from 1 after the fixed header rows, so FixedRows - 1 is added
             ' to reach grid rows. With FixedRows = 2, "5" becomes grid row 6.
-            Main.StartRow = CInt(CDbl(FromRows.Text) + (Form2.Grid1.FixedRows - 1))
+            Main.StartRow = CInt(Int(CDbl(FromRows.Text)) + (Form2.Grid1.FixedRows - 1))
 
-            Main.EndRow = CInt(CDbl(ToRows.Text) + (Form2.Grid1.FixedRows - 1))
+            Main.EndRow = CInt(Int(CDbl(ToRows.Text)) + (Form2.Grid1.FixedRows - 1))
 
         End If
 

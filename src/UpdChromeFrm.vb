@@ -31,6 +31,7 @@ Public Class UpdChromeFrm
             Dim strCurVer As String = GetChromeVersion()
             If strCurVer = "Not found" Then
                 MsgBox("Unable to get the current version of chrome browser." & vbCrLf & vbCrLf & "Please visit https://chromedriver.storage.googleapis.com/index.html and download the latest Chrome Driver and copy it" & vbCrLf & "manually to the HDL folder:" & Main.DrvFolder)
+                Button1.Enabled = True
                 Return False
             End If
             Button1.Enabled = False
@@ -46,7 +47,8 @@ Public Class UpdChromeFrm
             Dim fName As String = "chromedriver_win32.zip"
             Dim LatestVer As String = ""
             Dim DnldLink As String = ""
-            With New WebClient
+            Using Client As New WebClient
+            With Client
                 If iChrVer > 114 Then
                     Link = " https://googlechromelabs.github.io/chrome-for-testing/LATEST_RELEASE_" & strCurVer
                     fName = "chromedriver-win32.zip"
@@ -67,6 +69,7 @@ Public Class UpdChromeFrm
                 System.Threading.Thread.Sleep(100)
                 Application.DoEvents()
             End With
+            End Using
             If FileIO.FileSystem.FileExists(Path.GetTempPath & "\" + fName) Then
                 If iChrVer > 114 Then
                     If FileIO.FileSystem.DirectoryExists(Path.GetTempPath & "\chromedriver-win32") Then
@@ -80,6 +83,7 @@ Public Class UpdChromeFrm
             Else
                 Label1.Text = "Downloaded file does not exist..."
                 MsgBox("Downloaded File Does not exist.")
+                Button1.Enabled = True
                 Return False
             End If
             Label1.Text = "Moving the file to right folder....."
@@ -101,6 +105,7 @@ Public Class UpdChromeFrm
             Catch ex As Exception
                 MsgBox("Error in unzipping the file" & vbCrLf & vbCrLf & ex.ToString)
                 Label1.Text = "Error occurred. Please contact Data Loader support."
+                Button1.Enabled = True
                 Return False
             End Try
             Try
@@ -108,6 +113,7 @@ Public Class UpdChromeFrm
             Catch ex As Exception
                 MsgBox("Error in copying the file to Data Loader folder." & vbCrLf & vbCrLf & ex.ToString)
                 Label1.Text = "Error occurred. Please contact Data Loader support."
+                Button1.Enabled = True
                 Return False
             End Try
             Label1.Text = "Driver updated successfully." & vbCrLf & vbCrLf _
@@ -132,8 +138,8 @@ Public Class UpdChromeFrm
 
     Private Sub UpdChromeFrm_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If FirstTime = True Then
-            DownloadAndInstallChromeDriver()
             FirstTime = False
+            DownloadAndInstallChromeDriver()
         End If
     End Sub
 End Class

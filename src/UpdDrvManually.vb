@@ -83,7 +83,7 @@ Public Class UpdDrvManually
                 .CreateNoWindow = True,
                 .RedirectStandardOutput = True
             }
-            Dim proc As New Process() With {
+            Using proc As New Process() With {
                 .StartInfo = startInfo
             }
             proc.Start()
@@ -93,6 +93,7 @@ Public Class UpdDrvManually
             ' starting "geckodriver 0.33.0" gives "0.33.0". A missing exe or shorter output throws
             ' and yields "".
             Return Ver(1)
+            End Using
 
         Catch ex As Exception
             Return ""
@@ -108,13 +109,14 @@ Public Class UpdDrvManually
                 .CreateNoWindow = True,
                 .RedirectStandardOutput = True
             }
-            Dim proc As New Process() With {
+            Using proc As New Process() With {
                 .StartInfo = startInfo
             }
             proc.Start()
             Dim output As String = proc.StandardOutput.ReadToEnd()
             Dim Ver As String() = Split(output.ToString, " ")
             Return Ver(1)
+            End Using
 
         Catch ex As Exception
             Return ""
@@ -130,7 +132,7 @@ Public Class UpdDrvManually
                 .CreateNoWindow = True,
                 .RedirectStandardOutput = True
             }
-            Dim proc As New Process() With {
+            Using proc As New Process() With {
                 .StartInfo = startInfo
             }
             proc.Start()
@@ -139,6 +141,7 @@ Public Class UpdDrvManually
             ' msedgedriver output is read at the fourth word (index 3), not the second as for the
             ' other two drivers.
             Return Ver(3)
+            End Using
 
         Catch ex As Exception
             Return ""
@@ -189,10 +192,11 @@ Public Class UpdDrvManually
             Dim parser = New AngleSharp.Html.Parser.HtmlParser()
             Dim document As Html.Dom.IHtmlDocument = parser.ParseDocument(htmlContent)
             ' Only an exact match on the whole class attribute counts, and the first match is
-            ' taken as the latest release. With no match the result is Nothing.
+            ' taken as the latest release; its last word is the version. With no match the result
+            ' is Nothing.
             Dim elements = document.QuerySelectorAll("[class=""Link--primary Link""]")
             '<a href="/mozilla/geckodriver/releases/tag/v0.33.0/" data-view-component="true" class="Link--primary Link">geckodriver 0.33.0</a>
-            Return elements.Select(Function(element) element.TextContent).FirstOrDefault()?.Trim(" "c, ControlChars.Cr, ControlChars.Lf)
+            Return elements.Select(Function(element) element.TextContent).FirstOrDefault()?.Trim(" "c, ControlChars.Cr, ControlChars.Lf).Split(" "c).Last()
 
 
         End Using

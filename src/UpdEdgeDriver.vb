@@ -43,6 +43,7 @@ Public Class UpdEdgeDriver
                 MsgBox("Unable to get the current version of Edge browser." +
                              vbCrLf + vbCrLf + "Please visit https://developer.microsoft.com/en-us/microsoft-edge/tools/webdriver/ and download the latest Edge Driver and copy it" + vbCrLf +
                              "manually to the HDL folder:" & Main.DrvFolder)
+                Button1.Enabled = True
                 DownloadAndInstallEdgeDriver = False
                 Exit Function
             End If
@@ -75,6 +76,10 @@ Public Class UpdEdgeDriver
             Else
                 Label1.Text = "Downloaded file does not exist..."
                 MsgBox("Downloaded File does not exist.")
+                Button1.Enabled = True
+                If (My.Computer.FileSystem.DirectoryExists(toFolder)) Then
+                    My.Computer.FileSystem.DeleteDirectory(toFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                End If
                 DownloadAndInstallEdgeDriver = False
                 Exit Function
             End If
@@ -109,6 +114,10 @@ Public Class UpdEdgeDriver
             Catch ex As Exception
                 MsgBox("Error in unzipping the file" + vbCrLf + vbCrLf + ex.ToString)
                 Label1.Text = "Error occurred. Please contact Data Loader support."
+                Button1.Enabled = True
+                If (My.Computer.FileSystem.DirectoryExists(toFolder)) Then
+                    My.Computer.FileSystem.DeleteDirectory(toFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                End If
                 DownloadAndInstallEdgeDriver = False
                 Exit Function
             End Try
@@ -119,6 +128,7 @@ Public Class UpdEdgeDriver
             Catch ex As Exception
                 MsgBox("Error in copying the file to  HDLDrivers folder." + vbCrLf + vbCrLf + ex.ToString)
                 Label1.Text = "Error occurred. Please contact Data Loader support."
+                Button1.Enabled = True
                 If (My.Computer.FileSystem.DirectoryExists(toFolder)) Then
                     My.Computer.FileSystem.DeleteDirectory(toFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
                 End If
@@ -151,8 +161,8 @@ Public Class UpdEdgeDriver
     ''' </summary>
     Private Sub UpdEdgeDriver_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If FirstTime Then
-            DownloadAndInstallEdgeDriver()
             FirstTime = False
+            DownloadAndInstallEdgeDriver()
         End If
     End Sub
 

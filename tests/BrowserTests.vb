@@ -74,6 +74,58 @@ Public Class BrowserTests
               End Sub, 300)
     End Sub
 
+    <Fact>
+    Public Sub LoadPaintsARowFailedWhenOneOfItsStepsFails()
+        RunUi(Sub()
+                  FreshForm2()
+                  Dim Steps As String = TempFile("steps.htm")
+                  File.WriteAllText(Steps, "<html><body><input type=""button"" id=""hidden"" value=""Go"" style=""display:none""><input type=""text"" id=""name"" name=""name""></body></html>")
+                  PutColumn(1, "INPUT", "Text", "name", {"Ann", "", "Bob", "Cy"})
+                  PutColumn(2, "INPUT", "Button", "hidden", {"", "1", "", ""})
+                  PutColumn(3, "INPUT", "Text", "nosuch", {"", "", "x", ""})
+                  Grid.Cell(4, 3).Text = ""
+                  PutColumn(4, "", "TimeDelay", "", {"#100", "#100", "#100", ""})
+                  Main.FrmURL = "file://" & Steps
+                  Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
+                  Settings.SkipBlank = "Y"
+                  Dim Loader As Form32 = LoadRows(Sub(f)
+                                                  End Sub)
+                  Try
+                      ' A field that cannot be clicked, one that is not found and an empty time
+                      ' delay each fail their row.
+                      Assert.Equal({Main.RowSuccColor, Main.RowErrColor, Main.RowErrColor, Main.RowErrColor},
+                                   {Grid.Cell(6, 1).BackColor, Grid.Cell(7, 1).BackColor, Grid.Cell(8, 1).BackColor, Grid.Cell(9, 1).BackColor})
+                      Assert.Contains("Successfully Loaded 1 Rows", Loader.LogTxt.Text)
+                      Assert.Contains("3 Rows got errors", Loader.LogTxt.Text)
+                  Finally
+                      Settings.SkipBlank = "N"
+                      Loader.Close()
+                  End Try
+              End Sub, 300)
+    End Sub
+
+    <Fact>
+    Public Sub StartIsRefusedWhenTheBrowserDidNotOpen()
+        RunUi(Sub()
+                  FreshForm2()
+                  PutIndexDocument({"Ann", "pw1", "first", "Canada", "Phone", "1"})
+                  Global.HDLNet.My.MySettings.Default.HDLBrowser = "FF"
+                  AnswerMsgBox(DialogResult.OK)
+                  Form2.LoadBtn.PerformClick()
+                  Dim Loader As Form32 = Global.HDLNet.My.MyProject.Forms.Form32
+                  Try
+                      Assert.True(WaitFor(Function() Messages.Count = 1))
+                      Assert.StartsWith("Error in starting FireFox browser", Messages(0))
+                      AnswerMsgBox(DialogResult.OK)
+                      Loader.StartBtn.PerformClick()
+                      Assert.Equal("The browser is not open. Please click Exit and retry.", Messages(1))
+                  Finally
+                      Global.HDLNet.My.MySettings.Default.HDLBrowser = "CH"
+                      Loader.Close()
+                  End Try
+              End Sub, 300)
+    End Sub
+
     Private Shared Function Recorder() As Form1
         Return Global.HDLNet.My.MyProject.Forms.Form1
     End Function

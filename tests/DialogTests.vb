@@ -124,11 +124,19 @@ Public Class DialogTests
                                                    f.Button4.PerformClick()
                                                End Sub)
                   Form2.ToolStripMenuItem17.PerformClick()
+                  ' The Chrome driver update that a driver mismatch opens says why it stops, and its button then closes it.
+                  AnswerMsgBox(DialogResult.OK)
+                  WhenShown(Of UpdChromeFrm)(Sub(c)
+                                                 Shown.Add(CStr(c.Button1.Enabled))
+                                                 c.Close()
+                                             End Sub)
+                  Global.HDLNet.My.MyProject.Forms.UpdChromeFrm.ShowDialog()
                   Assert.Equal({"Unable to verify the current Chrome Browser version.",
                                 "Unable to verify the current MS Edge browser version",
                                 "Unable to verify the current FireFox browser version",
-                                "Unable to verify the current Chrome Browser version."}, Shown)
-                  Assert.StartsWith("Unable to get the current version of chrome browser.", Messages.Single())
+                                "Unable to verify the current Chrome Browser version.", "True"}, Shown)
+                  Assert.Equal(2, Messages.Count)
+                  Assert.True(Messages.All(Function(m) m.StartsWith("Unable to get the current version of chrome browser.")))
               End Sub)
     End Sub
 

@@ -90,6 +90,7 @@ Public Class DocumentTests
                   Grid.Cell(6, 2).ForeColor = Color.Blue
                   Main.FrmURL = "http://example.test/save"
                   Form2.DescTBox.Text = "Saved doc"
+                  Main.PopupOpt = 1
                   Dim Doc As String = TempFile("save.hdl2")
                   File.Delete(Doc)
                   Dim n As Integer = Grid.Rows
@@ -113,11 +114,13 @@ Public Class DocumentTests
                   Assert.Equal(Main.G_Wb_IE, Grid.Cell(n, 1).Text)
 
                   FreshForm2()
+                  Main.PopupOpt = 3
                   AnswerFileDialog(Doc)
                   Form2.mOpen_Click(Form2.mOpen, EventArgs.Empty)
                   Assert.Equal(Saved, Snapshot())
                   Assert.Equal("http://example.test/save", Main.FrmURL)
                   Assert.Equal("Saved doc", Form2.DescTBox.Text)
+                  Assert.Equal(1, Main.PopupOpt)
               End Sub)
     End Sub
 
@@ -135,6 +138,14 @@ Public Class DocumentTests
                   Assert.Equal(2, Lines.Length)
                   Assert.StartsWith("Ann,Rome,", Lines(0))
                   Assert.StartsWith("""Lee, Jo"",,", Lines(1))
+
+                  ' With a document open the dialog offers its name as .csv: Cancel writes nothing.
+                  File.Delete(Doc)
+                  Form2.cdOpen.FileName = TempFile("export.hdl2")
+                  CancelFileDialog()
+                  Form2.mExport_Click(Form2.mExport, EventArgs.Empty)
+                  Assert.False(File.Exists(Doc))
+                  Assert.Equal(TempFile("export.hdl2"), Form2.cdOpen.FileName)
               End Sub)
     End Sub
 
@@ -221,6 +232,17 @@ Public Class DocumentTests
                   Assert.Equal("", Form2.FileName)
                   Assert.Equal(Before, Snapshot())
 
+                  ' Save and Save As to a file that cannot be written: the message, no trailer rows left.
+                  Dim Unwritable As String = Path.Combine(TempFile("no-such-folder"), "doc.hdl2")
+                  Form2.FileName = Unwritable
+                  AnswerMsgBox(DialogResult.OK)
+                  Form2.mSave_Click(Form2.mSave, EventArgs.Empty)
+                  AnswerFileDialog(Unwritable)
+                  AnswerMsgBox(DialogResult.OK)
+                  Form2.mSaveAs_Click(Form2.mSaveAs, EventArgs.Empty)
+                  Assert.Equal(2, Messages.Count)
+                  Assert.False(Form2.SavedChanges)
+                  Assert.Equal(Before, Snapshot())
               End Sub)
     End Sub
 
@@ -232,7 +254,7 @@ Public Class DocumentTests
                   PutColumn(1, "INPUT", "text", "name", {"Ann"})
                   Dim Before As List(Of String) = Snapshot()
                   Dim Doc As String = TempFile("import.txt")
-                  File.WriteAllText(Doc, """Smith, J,Paris" & vbCrLf & "Lee,Oslo" & vbCrLf)
+                  File.WriteAllText(Doc, """Smith, J,Paris" & vbCrLf & "Lee,Oslo" & vbCrLf & "Notes" & vbCrLf)
                   WhenShown(Of Form11)(Sub(f) f.BeginInvoke(Sub() f.Command1.PerformClick()))
                   AnswerFileDialog(Doc)
                   AnswerMsgBox(DialogResult.OK)
@@ -260,6 +282,11 @@ Public Class DocumentTests
                   Dim R As Integer = Enumerable.Range(0, Grid.Rows).First(Function(i) Grid.Cell(i, 1).Text = "Smith; J")
                   Assert.Equal({"Paris", "Lee", "Oslo"}, {Grid.Cell(R, 2).Text, Grid.Cell(R + 1, 1).Text, Grid.Cell(R + 1, 2).Text})
                   Assert.Equal(6, R)
+
+                  ' No qualifier: a line with an empty field is imported whole.
+                  File.WriteAllText(Doc, ",Graz" & vbCrLf)
+                  Import(Doc, False, 0, 2)
+                  Assert.Equal({"", "Graz"}, {Grid.Cell(8, 1).Text, Grid.Cell(8, 2).Text})
               End Sub)
     End Sub
 

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports HDLNet
 
 ''' <summary>Jobs 9 to 21: the Edit, AutoFill and Headings commands of Form2 on its grid.</summary>
@@ -92,6 +93,20 @@ Public Class EditTests
                   Form2.mCut_Click(Form2.mCut, EventArgs.Empty)
                   Assert.Equal("Cy" & vbTab & "Graz", Clipboard.GetText())
                   Assert.Equal({"", ""}, Texts(8, 1, 8, 2))
+
+                  ' A right click opens the context menu where the pointer is, wherever the window stands.
+                  Dim State As FormWindowState = Form2.WindowState
+                  Form2.WindowState = FormWindowState.Normal
+                  Form2.Location = New Point(200, 150)
+                  Dim Up As MethodInfo = GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance)
+                  Up.Invoke(Grid, {New MouseEventArgs(MouseButtons.Right, 1, 40, 30, 0)})
+                  Try
+                      Assert.True(WaitFor(Function() Form2.ContextMenuStrip1.Visible))
+                      Assert.Equal(Grid.PointToScreen(New Point(40, 30)), Form2.ContextMenuStrip1.Bounds.Location)
+                  Finally
+                      Form2.ContextMenuStrip1.Close()
+                      Form2.WindowState = State
+                  End Try
               End Sub)
     End Sub
 
