@@ -43,6 +43,20 @@ Public Class BrowserTests
         Return Loader
     End Function
 
+    ''' <summary>Loads every row with SkipBlank set, runs Check on the loader, then sets SkipBlank back and closes the loader.</summary>
+    Private Shared Sub LoadSkippingBlanks(Check As Action(Of Form32))
+        Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
+        Settings.SkipBlank = "Y"
+        Dim Loader As Form32 = LoadRows(Sub(f)
+                                        End Sub)
+        Try
+            Check(Loader)
+        Finally
+            Settings.SkipBlank = "N"
+            Loader.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LoadFillsEachRowIntoThePageAndPaintsIt()
         RunUi(Sub()
@@ -50,27 +64,20 @@ Public Class BrowserTests
                   PutIndexDocument({"Ann", "pw1", "first", "Canada", "Phone", "1"},
                                    {"Bob", "pw2", "second", "Australia", "Mail", "0"})
                   PutColumn(8, "INPUT", "Text", "nosuchfield", {"", "x"})
-                  Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
-                  Settings.SkipBlank = "Y"
-                  Dim Loader As Form32 = LoadRows(Sub(f)
-                                                    End Sub)
-                  Try
-                      Assert.Equal(Main.RowSuccColor, Grid.Cell(6, 1).BackColor)
-                      Assert.Equal(Main.RowErrColor, Grid.Cell(7, 1).BackColor)
-                      Assert.Equal(Main.ColErrColor, Grid.Cell(7, 8).BackColor)
-                      Assert.Contains("Successfully Loaded 1 Rows", Loader.LogTxt.Text)
-                      Assert.Contains("1 Rows got errors", Loader.LogTxt.Text)
-                      Dim Received As String = Driver(Loader).FindElement(By.Id("received")).Text
-                      Assert.Contains("firstname = Bob", Received)
-                      Assert.Contains("password = pw2", Received)
-                      Assert.Contains("comments = second", Received)
-                      Assert.Contains("country = Australia", Received)
-                      Assert.Contains("contact = Mail", Received)
-                      Assert.DoesNotContain("newsletter", Received)
-                  Finally
-                      Settings.SkipBlank = "N"
-                      Loader.Close()
-                  End Try
+                  LoadSkippingBlanks(Sub(Loader)
+                                         Assert.Equal(Main.RowSuccColor, Grid.Cell(6, 1).BackColor)
+                                         Assert.Equal(Main.RowErrColor, Grid.Cell(7, 1).BackColor)
+                                         Assert.Equal(Main.ColErrColor, Grid.Cell(7, 8).BackColor)
+                                         Assert.Contains("Successfully Loaded 1 Rows", Loader.LogTxt.Text)
+                                         Assert.Contains("1 Rows got errors", Loader.LogTxt.Text)
+                                         Dim Received As String = Driver(Loader).FindElement(By.Id("received")).Text
+                                         Assert.Contains("firstname = Bob", Received)
+                                         Assert.Contains("password = pw2", Received)
+                                         Assert.Contains("comments = second", Received)
+                                         Assert.Contains("country = Australia", Received)
+                                         Assert.Contains("contact = Mail", Received)
+                                         Assert.DoesNotContain("newsletter", Received)
+                                     End Sub)
               End Sub, 300)
     End Sub
 
@@ -86,21 +93,14 @@ Public Class BrowserTests
                   Grid.Cell(4, 3).Text = ""
                   PutColumn(4, "", "TimeDelay", "", {"#100", "#100", "#100", ""})
                   Main.FrmURL = "file://" & Steps
-                  Dim Settings As Global.HDLNet.My.MySettings = Global.HDLNet.My.MySettings.Default
-                  Settings.SkipBlank = "Y"
-                  Dim Loader As Form32 = LoadRows(Sub(f)
-                                                  End Sub)
-                  Try
-                      ' A field that cannot be clicked, one that is not found and an empty time
-                      ' delay each fail their row.
-                      Assert.Equal({Main.RowSuccColor, Main.RowErrColor, Main.RowErrColor, Main.RowErrColor},
-                                   {Grid.Cell(6, 1).BackColor, Grid.Cell(7, 1).BackColor, Grid.Cell(8, 1).BackColor, Grid.Cell(9, 1).BackColor})
-                      Assert.Contains("Successfully Loaded 1 Rows", Loader.LogTxt.Text)
-                      Assert.Contains("3 Rows got errors", Loader.LogTxt.Text)
-                  Finally
-                      Settings.SkipBlank = "N"
-                      Loader.Close()
-                  End Try
+                  ' A field that cannot be clicked, one that is not found and an empty time delay
+                  ' each fail their row.
+                  LoadSkippingBlanks(Sub(Loader)
+                                         Assert.Equal({Main.RowSuccColor, Main.RowErrColor, Main.RowErrColor, Main.RowErrColor},
+                                                      {Grid.Cell(6, 1).BackColor, Grid.Cell(7, 1).BackColor, Grid.Cell(8, 1).BackColor, Grid.Cell(9, 1).BackColor})
+                                         Assert.Contains("Successfully Loaded 1 Rows", Loader.LogTxt.Text)
+                                         Assert.Contains("3 Rows got errors", Loader.LogTxt.Text)
+                                     End Sub)
               End Sub, 300)
     End Sub
 
