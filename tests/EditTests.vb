@@ -94,18 +94,23 @@ Public Class EditTests
                   Assert.Equal("Cy" & vbTab & "Graz", Clipboard.GetText())
                   Assert.Equal({"", ""}, Texts(8, 1, 8, 2))
 
-                  ' A right click opens the context menu where the pointer is, wherever the window stands.
-                  Dim State As FormWindowState = Form2.WindowState
-                  Form2.WindowState = FormWindowState.Normal
-                  Form2.Location = New Point(200, 150)
+                  ' A right click opens the context menu where the pointer is, below the menu bar and tool bar.
+                  ' The window manager may still be placing the window: wait until the grid stands still.
+                  Assert.True(WaitFor(Function()
+                                          Dim Was As Point = Grid.PointToScreen(Point.Empty)
+                                          Application.DoEvents()
+                                          Threading.Thread.Sleep(200)
+                                          Application.DoEvents()
+                                          Return Was = Grid.PointToScreen(Point.Empty)
+                                      End Function))
+                  Dim Pointer As Point = Grid.PointToScreen(New Point(40, 30))
                   Dim Up As MethodInfo = GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance)
                   Up.Invoke(Grid, {New MouseEventArgs(MouseButtons.Right, 1, 40, 30, 0)})
                   Try
                       Assert.True(WaitFor(Function() Form2.ContextMenuStrip1.Visible))
-                      Assert.Equal(Grid.PointToScreen(New Point(40, 30)), Form2.ContextMenuStrip1.Bounds.Location)
+                      Assert.Equal(Pointer, Form2.ContextMenuStrip1.Bounds.Location)
                   Finally
                       Form2.ContextMenuStrip1.Close()
-                      Form2.WindowState = State
                   End Try
               End Sub)
     End Sub
