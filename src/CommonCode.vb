@@ -1,4 +1,4 @@
-Module CommonCode2
+Module CommonCode
     Dim CurWinHndl As String = ""
     Dim PopupOpened As Boolean = False
     ' finds the item and sets the value as requested
