@@ -16,7 +16,6 @@ Friend Class Form32
 
 	Public StopLoading As Boolean
 	Private IsBusy As Boolean
-	Private ff As IWebDriver
 	''' <summary>
 	''' WithEvents is needed so the ScriptExecuting and ScriptExecuted handlers below receive fff's
 	''' events.
@@ -42,7 +41,7 @@ Friend Class Form32
 	''' first activation, and only once FrmURL is non-empty.
 	''' </summary>
 	Private Sub Form32_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
-		Dim Err_Renamed, Success As Boolean
+		Dim Success As Boolean
 		On Error GoTo InitError
 		If FirstTime And Len(FrmURL) > 0 Then
 			FirstTime = False
@@ -83,7 +82,6 @@ InitError:
 		MsgBox(Err.Description)
 	End Sub
 	Private Function SetupChromeForLoading() As Boolean
-		Dim Success As Boolean
 		On Error GoTo ChromeErr
 		Dim Options As ChromeOptions = New ChromeOptions
 		Dim ChromeProfilePath As String
@@ -148,7 +146,6 @@ ChromeErr:
 	End Function
 	Private Function SetupFireFoxforLoading() As Boolean
 		On Error GoTo FFErr
-		Dim Success As Boolean
 		Dim profileManager As FirefoxProfileManager = New FirefoxProfileManager
 		' Firefox uses the profile named "selenium" from the Firefox profile manager.
 		Dim myProfile As FirefoxProfile = profileManager.GetProfile("selenium")
@@ -265,7 +262,6 @@ EdgeErr:
 	''' </summary>
 	Private Sub Form32_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		Dim Cancel As Boolean = eventArgs.Cancel
-		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		On Error Resume Next
 		If CancelButt.Visible = True Then
 			If MsgBox("Cancel loading and Exit?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -291,20 +287,20 @@ EdgeErr:
 	Private Sub Form32_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
 	End Sub
 	''' <summary>
-	''' Grid1 rows 0 to 5 describe each column: 0 cell type, 1 field type, 2 cell data, 3 name, 4
-	''' value and 5 extra info. Rows StartRow to EndRow hold the data, and columns 1 to Cols - 1 are
+	''' Grid1 rows 0 to 5 describe each column: 0 tag name, 1 field type, 2 id, 3 name, 4 heading
+	''' and 5 XPath. Rows StartRow to EndRow hold the data, and columns 1 to Cols - 1 are
 	''' processed left to right.
 	''' </summary>
-	Public Sub Load_Renamed(ByVal Grid1 As FlexCell.Grid)
+	Public Sub LoadGrid(ByVal Grid1 As FlexCell.Grid)
 		On Error GoTo IEError
 		Dim TotRows, j, RowNo As Integer
-		Dim Ty, Nm, Va As String
+		Dim Ty, Nm, Heading As String
 		Dim CurCellText As String
 		Dim CurCmd As String = ""
 		Dim S As Short
 		Dim S1 As Short
 		Dim ColSuc As Boolean
-		Dim CelTy, CelDa, CelInfo As String
+		Dim TagNm, ID, XPath As String
 		TotRows = EndRow - StartRow + 1
 		Dim RowCnt As Integer = 1
 		If LastN < 6 Then
@@ -329,8 +325,6 @@ EdgeErr:
 			DemoMode = False
 		End If
 
-		Dim TimeCnt As Integer = 1
-		Dim LoadingTimer As New TimeSpan(0, 0, 60)
 		For RowNo = StartRow To EndRow
 			Label3.Text = "Started Loading Row : " & Form2.Grid1.Cell(RowNo, 0).Text
 			ColSuc = True
@@ -364,12 +358,12 @@ EdgeErr:
 			End If
 
 			For j = 1 To Grid1.Cols - 1
-				CelTy = Grid1.Cell(0, j).Text
+				TagNm = Grid1.Cell(0, j).Text
 				Ty = Grid1.Cell(1, j).Text
-				CelDa = Grid1.Cell(2, j).Text
+				ID = Grid1.Cell(2, j).Text
 				Nm = Grid1.Cell(3, j).Text
-				Va = Grid1.Cell(4, j).Text
-				CelInfo = Grid1.Cell(5, j).Text
+				Heading = Grid1.Cell(4, j).Text
+				XPath = Grid1.Cell(5, j).Text
 				CurCellText = Grid1.Cell(RowNo, j).Text
 				Label3.Text = "Processing Cell:" & Ty & " Name:" & Nm
 				Label3.Refresh()
@@ -389,7 +383,7 @@ EdgeErr:
 					' ImgLinkTry starts at 0 for each cell and rises by one per failed attempt.
 					ImgLinkTry = 0
                     While S <= RetryTime And Not StopLoading
-                        If GetAndSetItem(fff, CelTy, Ty, CelDa, Nm, Va, CelInfo, CurCellText, RowNo) Then
+                        If GetAndSetItem(fff, TagNm, Ty, ID, Nm, Heading, XPath, CurCellText, RowNo) Then
                             Exit While
                         End If
                         Label4.Visible = True
@@ -551,7 +545,6 @@ CheckRows:
                     Exit For
                 End If
             End If
-            TimeCnt = TimeCnt + 1
         Next RowNo
         If StopLoading = False Then
             ' RowCnt - 1 counts every row visited, skipped ones included.
@@ -587,7 +580,7 @@ IEError:
             Resume Next
         Else
             ColSuc = False
-            HandleLoadErr(j, Erl(), CelTy & ",Type:" & Ty & ", Name:" & Nm & ",Value:" & CurCellText & Err.Description)
+            HandleLoadErr(j, Erl(), TagNm & ",Type:" & Ty & ", Name:" & Nm & ",Value:" & CurCellText & Err.Description)
         End If
         Resume Next
     End Sub
@@ -616,13 +609,11 @@ NoMore:
 	''' returns an empty string.
 	''' </summary>
 	Public Function GetRadioValue(ByVal ItemName As String, ByVal CellText As String) As String
-		Dim Success As Boolean
 		Dim CurVal As String = ""
 		Dim j As Integer
 		For j = 0 To UBound(ChoArray)
 			If UCase(Trim(ChoArray(j).Text)) = UCase(Trim(CellText)) And UCase(Trim(ChoArray(j).Name)) = UCase(Trim(ItemName)) Then
 				CurVal = ChoArray(j).Value
-				Success = True
 				Exit For
 			End If
 		Next j
@@ -636,7 +627,6 @@ NoMore:
 	''' settings instead of showing the dialog.
 	''' </summary>
 	Private Sub CallLoading()
-		Dim i As Integer
 
 
 		CancelLoading = False
@@ -658,7 +648,7 @@ NoMore:
 		CancelButt.Visible = True
 		Label1.Text = ""
 		If CancelLoading = False Then
-			Me.Load_Renamed(Form2.Grid1)
+			Me.LoadGrid(Form2.Grid1)
 		Else
 			CancelButt.Visible = False
 			StartBtn.Enabled = True
