@@ -51,39 +51,39 @@ Partial Public Class Form2
 	''' These items only forward to the matching menu handlers, so each action keeps one
 	''' implementation.
 	''' </summary>
-	Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
+	Private Sub mDataColumn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mDataColumn1.Click
 		mDataColumn_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+	Private Sub mHotKey1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mHotKey1.Click
 		mHotKey_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+	Private Sub mKeyStroke1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mKeyStroke1.Click
 		mKeyStroke_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+	Private Sub mTimeDelay1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mTimeDelay1.Click
 		mTimeDelay_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
+	Private Sub mNewFormField1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mNewFormField1.Click
 		mNewFormField_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
+	Private Sub mGoForwardLink1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mGoForwardLink1.Click
 		mGoForwardLink_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
+	Private Sub mGoBack1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mGoBack1.Click
 		mGoBack_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
+	Private Sub mWaitrefresh1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mWaitrefresh1.Click
 		mWaitrefresh_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
+	Private Sub mMouseClick1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mMouseClick1.Click
 		mMouseClick_Click(sender, e)
 	End Sub
 	
@@ -91,18 +91,18 @@ Partial Public Class Form2
 		
 	End Sub
 	
-	Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
+	Private Sub mMarkRowNotLoaded1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mMarkRowNotLoaded1.Click
 		mMarkRowNotLoaded_Click(sender, e)
 	End Sub
 	
-	Private Sub ToolStripMenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem14.Click
+	Private Sub mMarkRowLoaded1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mMarkRowLoaded1.Click
 		mMarkRowLoaded_Click(sender, e)
 	End Sub
 
-	Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
+	Private Sub mGetMouseCoord1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mGetMouseCoord1.Click
 		mGetMouseCoord_Click(sender, e)
 	End Sub
-	Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
+	Private Sub mCaptureMissingItems1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mCaptureMissingItems1.Click
 		mCaptureMissingItems_Click(sender, e)
 	End Sub
 	
@@ -187,7 +187,7 @@ Partial Public Class Form2
 		
 	End Sub
 	
-	Private Sub ToolStripMenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem17.Click
+	Private Sub mUpdateDrivers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mUpdateDrivers.Click
 		UpdDrvManually.ShowDialog()
 	End Sub
 End Class

@@ -113,21 +113,21 @@ Partial Class Form2
         Me.SepbeforeInsertCol1 = New System.Windows.Forms.ToolStripSeparator()
         Me.appCol1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem11 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mCaptureMissingItems1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mInsert1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mHotKey1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mKeyStroke1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mTimeDelay1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mDataColumn1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mNewFormField1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mGoForwardLink1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mGoBack1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mWaitrefresh1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mMouseClick1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.addRow1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.delRow1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -146,13 +146,13 @@ Partial Class Form2
         Me.mResetColWidth1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mSepResetCol11 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem13 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mMarkRow1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mMarkRowNotLoaded1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mMarkRowLoaded1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem15 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem17 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem16 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mGetMouseCoord1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mUpdateDrivers = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mSep14 = New System.Windows.Forms.ToolStripSeparator()
         Me.MainMenu1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         CType(Me.Image1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -545,7 +545,7 @@ Partial Class Form2
         '
         'mHelp
         '
-        Me.mHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mContents, Me.mSep11, Me.mDemo, Me.mSep12, Me.ToolStripMenuItem17, Me.mSep13, Me.mVisitWebsite, Me.mOtherProducts, Me.ToolStripMenuItem16, Me.mAbout})
+        Me.mHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mContents, Me.mSep11, Me.mDemo, Me.mSep12, Me.mUpdateDrivers, Me.mSep13, Me.mVisitWebsite, Me.mOtherProducts, Me.mSep14, Me.mAbout})
         Me.mHelp.Name = "mHelp"
         Me.mHelp.Size = New System.Drawing.Size(44, 20)
         Me.mHelp.Text = "&Help"
@@ -866,7 +866,7 @@ Partial Class Form2
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Undo1, Me.mCut1, Me.mEditSep11, Me.mCopy1, Me.mPaste1, Me.mPasteSkip1, Me.mEditSep21, Me.mClear1, Me.SepbeforeInsertCol1, Me.appCol1, Me.ToolStripSeparator6, Me.ToolStripMenuItem11, Me.ToolStripSeparator5, Me.ToolStripMenuItem1, Me.addRow1, Me.ToolStripSeparator1, Me.delRow1, Me.delCol1, Me.mSep21, Me.mFill1, Me.mSepBeforeMark1, Me.mResetColWidth1, Me.mSepResetCol11, Me.ToolStripSeparator7, Me.ToolStripMenuItem12, Me.ToolStripSeparator8, Me.ToolStripMenuItem15})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Undo1, Me.mCut1, Me.mEditSep11, Me.mCopy1, Me.mPaste1, Me.mPasteSkip1, Me.mEditSep21, Me.mClear1, Me.SepbeforeInsertCol1, Me.appCol1, Me.ToolStripSeparator6, Me.mCaptureMissingItems1, Me.ToolStripSeparator5, Me.mInsert1, Me.addRow1, Me.ToolStripSeparator1, Me.delRow1, Me.delCol1, Me.mSep21, Me.mFill1, Me.mSepBeforeMark1, Me.mResetColWidth1, Me.mSepResetCol11, Me.ToolStripSeparator7, Me.mMarkRow1, Me.ToolStripSeparator8, Me.mGetMouseCoord1})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(248, 422)
         '
@@ -933,93 +933,93 @@ Partial Class Form2
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         Me.ToolStripSeparator6.Size = New System.Drawing.Size(244, 6)
         '
-        'ToolStripMenuItem11
+        'mCaptureMissingItems1
         '
-        Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
-        Me.ToolStripMenuItem11.Size = New System.Drawing.Size(247, 22)
-        Me.ToolStripMenuItem11.Text = "Capture and Insert Missing Items"
+        Me.mCaptureMissingItems1.Name = "mCaptureMissingItems1"
+        Me.mCaptureMissingItems1.Size = New System.Drawing.Size(247, 22)
+        Me.mCaptureMissingItems1.Text = "Capture and Insert Missing Items"
         '
         'ToolStripSeparator5
         '
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripSeparator5.Size = New System.Drawing.Size(244, 6)
         '
-        'ToolStripMenuItem1
+        'mInsert1
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripSeparator2, Me.ToolStripMenuItem6, Me.ToolStripSeparator3, Me.ToolStripMenuItem7, Me.ToolStripMenuItem8, Me.ToolStripMenuItem9, Me.ToolStripSeparator4, Me.ToolStripMenuItem10})
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(247, 22)
-        Me.ToolStripMenuItem1.Text = "&Insert Column"
+        Me.mInsert1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mHotKey1, Me.mKeyStroke1, Me.mTimeDelay1, Me.mDataColumn1, Me.ToolStripSeparator2, Me.mNewFormField1, Me.ToolStripSeparator3, Me.mGoForwardLink1, Me.mGoBack1, Me.mWaitrefresh1, Me.ToolStripSeparator4, Me.mMouseClick1})
+        Me.mInsert1.Name = "mInsert1"
+        Me.mInsert1.Size = New System.Drawing.Size(247, 22)
+        Me.mInsert1.Text = "&Insert Column"
         '
-        'ToolStripMenuItem2
+        'mHotKey1
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem2.Text = "&Hot Key Stroke"
+        Me.mHotKey1.Name = "mHotKey1"
+        Me.mHotKey1.Size = New System.Drawing.Size(215, 22)
+        Me.mHotKey1.Text = "&Hot Key Stroke"
         '
-        'ToolStripMenuItem3
+        'mKeyStroke1
         '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem3.Text = "&Key Stroke Column"
+        Me.mKeyStroke1.Name = "mKeyStroke1"
+        Me.mKeyStroke1.Size = New System.Drawing.Size(215, 22)
+        Me.mKeyStroke1.Text = "&Key Stroke Column"
         '
-        'ToolStripMenuItem4
+        'mTimeDelay1
         '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem4.Text = "&Time Delay Column"
+        Me.mTimeDelay1.Name = "mTimeDelay1"
+        Me.mTimeDelay1.Size = New System.Drawing.Size(215, 22)
+        Me.mTimeDelay1.Text = "&Time Delay Column"
         '
-        'ToolStripMenuItem5
+        'mDataColumn1
         '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem5.Text = "&Data Column"
+        Me.mDataColumn1.Name = "mDataColumn1"
+        Me.mDataColumn1.Size = New System.Drawing.Size(215, 22)
+        Me.mDataColumn1.Text = "&Data Column"
         '
         'ToolStripSeparator2
         '
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripSeparator2.Size = New System.Drawing.Size(212, 6)
         '
-        'ToolStripMenuItem6
+        'mNewFormField1
         '
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem6.Text = "&New Form Field"
+        Me.mNewFormField1.Name = "mNewFormField1"
+        Me.mNewFormField1.Size = New System.Drawing.Size(215, 22)
+        Me.mNewFormField1.Text = "&New Form Field"
         '
         'ToolStripSeparator3
         '
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(212, 6)
         '
-        'ToolStripMenuItem7
+        'mGoForwardLink1
         '
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem7.Text = "Go Forward Link"
+        Me.mGoForwardLink1.Name = "mGoForwardLink1"
+        Me.mGoForwardLink1.Size = New System.Drawing.Size(215, 22)
+        Me.mGoForwardLink1.Text = "Go Forward Link"
         '
-        'ToolStripMenuItem8
+        'mGoBack1
         '
-        Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem8.Text = "Go Back Link"
+        Me.mGoBack1.Name = "mGoBack1"
+        Me.mGoBack1.Size = New System.Drawing.Size(215, 22)
+        Me.mGoBack1.Text = "Go Back Link"
         '
-        'ToolStripMenuItem9
+        'mWaitrefresh1
         '
-        Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
-        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem9.Text = "Wait Till Page Refresh Field"
-        Me.ToolStripMenuItem9.Visible = False
+        Me.mWaitrefresh1.Name = "mWaitrefresh1"
+        Me.mWaitrefresh1.Size = New System.Drawing.Size(215, 22)
+        Me.mWaitrefresh1.Text = "Wait Till Page Refresh Field"
+        Me.mWaitrefresh1.Visible = False
         '
         'ToolStripSeparator4
         '
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
         Me.ToolStripSeparator4.Size = New System.Drawing.Size(212, 6)
         '
-        'ToolStripMenuItem10
+        'mMouseClick1
         '
-        Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
-        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(215, 22)
-        Me.ToolStripMenuItem10.Text = "Mouse Click"
+        Me.mMouseClick1.Name = "mMouseClick1"
+        Me.mMouseClick1.Size = New System.Drawing.Size(215, 22)
+        Me.mMouseClick1.Text = "Mouse Click"
         '
         'addRow1
         '
@@ -1125,46 +1125,46 @@ Partial Class Form2
         Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
         Me.ToolStripSeparator7.Size = New System.Drawing.Size(244, 6)
         '
-        'ToolStripMenuItem12
+        'mMarkRow1
         '
-        Me.ToolStripMenuItem12.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem13, Me.ToolStripMenuItem14})
-        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.Size = New System.Drawing.Size(247, 22)
-        Me.ToolStripMenuItem12.Text = "Mark Row"
+        Me.mMarkRow1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mMarkRowNotLoaded1, Me.mMarkRowLoaded1})
+        Me.mMarkRow1.Name = "mMarkRow1"
+        Me.mMarkRow1.Size = New System.Drawing.Size(247, 22)
+        Me.mMarkRow1.Text = "Mark Row"
         '
-        'ToolStripMenuItem13
+        'mMarkRowNotLoaded1
         '
-        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
-        Me.ToolStripMenuItem13.Size = New System.Drawing.Size(136, 22)
-        Me.ToolStripMenuItem13.Text = "Not Loaded"
+        Me.mMarkRowNotLoaded1.Name = "mMarkRowNotLoaded1"
+        Me.mMarkRowNotLoaded1.Size = New System.Drawing.Size(136, 22)
+        Me.mMarkRowNotLoaded1.Text = "Not Loaded"
         '
-        'ToolStripMenuItem14
+        'mMarkRowLoaded1
         '
-        Me.ToolStripMenuItem14.Name = "ToolStripMenuItem14"
-        Me.ToolStripMenuItem14.Size = New System.Drawing.Size(136, 22)
-        Me.ToolStripMenuItem14.Text = "Loaded"
+        Me.mMarkRowLoaded1.Name = "mMarkRowLoaded1"
+        Me.mMarkRowLoaded1.Size = New System.Drawing.Size(136, 22)
+        Me.mMarkRowLoaded1.Text = "Loaded"
         '
         'ToolStripSeparator8
         '
         Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
         Me.ToolStripSeparator8.Size = New System.Drawing.Size(244, 6)
         '
-        'ToolStripMenuItem15
+        'mGetMouseCoord1
         '
-        Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
-        Me.ToolStripMenuItem15.Size = New System.Drawing.Size(247, 22)
-        Me.ToolStripMenuItem15.Text = "Get Mouse Screen Coordinates"
+        Me.mGetMouseCoord1.Name = "mGetMouseCoord1"
+        Me.mGetMouseCoord1.Size = New System.Drawing.Size(247, 22)
+        Me.mGetMouseCoord1.Text = "Get Mouse Screen Coordinates"
         '
-        'ToolStripMenuItem17
+        'mUpdateDrivers
         '
-        Me.ToolStripMenuItem17.Name = "ToolStripMenuItem17"
-        Me.ToolStripMenuItem17.Size = New System.Drawing.Size(180, 22)
-        Me.ToolStripMenuItem17.Text = "Update Drivers"
+        Me.mUpdateDrivers.Name = "mUpdateDrivers"
+        Me.mUpdateDrivers.Size = New System.Drawing.Size(180, 22)
+        Me.mUpdateDrivers.Text = "Update Drivers"
         '
-        'ToolStripMenuItem16
+        'mSep14
         '
-        Me.ToolStripMenuItem16.Name = "ToolStripMenuItem16"
-        Me.ToolStripMenuItem16.Size = New System.Drawing.Size(177, 6)
+        Me.mSep14.Name = "mSep14"
+        Me.mSep14.Size = New System.Drawing.Size(177, 6)
         '
         'Form2
         '

@@ -21,28 +21,28 @@ Partial Public Class Form2
     Public WithEvents mSepBeforeMark1 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mSepResetCol11 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mResetColWidth1 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mInsert1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mHotKey1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mKeyStroke1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mTimeDelay1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mDataColumn1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mNewFormField1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mGoForwardLink1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mGoBack1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mWaitrefresh1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mMouseClick1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mCaptureMissingItems1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mMarkRow1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mMarkRowNotLoaded1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mMarkRowLoaded1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mGetMouseCoord1 As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents FSwitch As System.Windows.Forms.ComboBox
     Public WithEvents Label3 As System.Windows.Forms.Label
 

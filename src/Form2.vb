@@ -6,13 +6,8 @@ Partial Public Class Form2
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' Despite its item-style name, this field is typed as a ToolStripSeparator. Code that treats
-    ''' it as a ToolStripMenuItem, for example reading Checked or DropDownItems, will not compile
-    ''' against it.
-    ''' </summary>
-    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mUpdateDrivers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mSep14 As System.Windows.Forms.ToolStripSeparator
 
     ''' <summary>
     ''' Class-level Dim makes a field Private, so only code inside this class, across all of its

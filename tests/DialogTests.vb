@@ -123,7 +123,7 @@ Public Class DialogTests
                                                    Shown.Add(f.Label2.Text)
                                                    f.Button4.PerformClick()
                                                End Sub)
-                  Form2.ToolStripMenuItem17.PerformClick()
+                  Form2.mUpdateDrivers.PerformClick()
                   ' The Chrome driver update that a driver mismatch opens says why it stops, and its button then closes it.
                   AnswerMsgBox(DialogResult.OK)
                   WhenShown(Of UpdChromeFrm)(Sub(c)
