@@ -233,7 +233,7 @@ EdgeErr:
 			If MsgBox("Error in starting MS Edge Browser" & vbCrLf & Err.Description & vbCrLf & vbCrLf & "Please download and intall matching MS Edge Driver and try again" & vbCrLf & vbCrLf & "Do you want to download and install the matching MS Edge Driver now?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 				KillConsoleWindow("EDGE")
 				UpdEdgeDriver.CallMode = "Load"
-				UpdEdgeDriver.ChrVer = ""
+				UpdEdgeDriver.EdgeVer = ""
 				UpdEdgeDriver.ShowDialog()
 			End If
 		Else

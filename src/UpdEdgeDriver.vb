@@ -10,18 +10,18 @@ Imports Microsoft.Win32
 Public Class UpdEdgeDriver
     Dim FirstTime As Boolean = True
     Public CallMode As String = ""
-    Public ChrVer As String = ""
+    Public EdgeVer As String = ""
 
     Public Function GetEdgeVersion() As String
-        ' The machine-wide install key is tried first, then the per-user key, then ChrVer. The
+        ' The machine-wide install key is tried first, then the per-user key, then EdgeVer. The
         ' "Not found" result is the sentinel that the caller tests for.
         Dim EdgeVersion As String = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\WOW6432Node\Microsoft\EdgeUpdate\Clients\{56EB18F8-B008-4CBD-B6D2-8C97FE7E9062}", "pv", Nothing)
         If EdgeVersion Is Nothing Then
             EdgeVersion = Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Edge\BLBeacon", "version", Nothing)
             If EdgeVersion Is Nothing Then
-                ' ChrVer must not be Nothing here, or Length throws.
-                If ChrVer.Length > 0 Then
-                    GetEdgeVersion = ChrVer
+                ' EdgeVer must not be Nothing here, or Length throws.
+                If EdgeVer.Length > 0 Then
+                    GetEdgeVersion = EdgeVer
                 Else
                     GetEdgeVersion = "Not found"
                 End If
