@@ -150,92 +150,11 @@ Partial Friend Class Form11
 			S = LineInput(TFileNo)
 			TextPreview.Text = TextPreview.Text & IIf(Len(TextPreview.Text) = 0, "", vbCrLf) & S
 			C = C + Len(S)
-			DelimitedPreview2(S, E)
+			DelimitedPreview(S, E)
 			E = False
 			S = ""
 		End While
 		FileClose(TFileNo)
-	End Sub
-	
-	Private Sub DelimitedPreview(ByVal TLine As String, ByVal Init As Boolean)
-		Dim C() As String
-		Dim N As Short
-		Dim M As Short
-		Dim OK As Boolean
-		OK = True
-		
-		If Init Then 'This mean the header or first column names
-			ColGrid.Clear()
-			ColGrid.Rows = 100
-			ColGrid.Cols = 0
-			If Main.TextQ = "" Then
-				C = Split(TLine, SFormat)
-			Else
-				Call MyTrim(TLine, C, OK, SFormat)
-			End If
-			'If there is text qualifier then checks for valid format
-			If Len(Main.TextQ) = 0 Then
-				NoOfCols = UBound(C) + 1
-			Else
-				If OK Then
-					NoOfCols = UBound(C) + 1
-					'If there is no valid error
-				Else
-					IsFileValid = False
-					MsgBox("Invalid Text ")
-					Exit Sub
-				End If
-			End If
-			ColGrid.Cols = NoOfCols
-			ColGrid.Rows = 0
-			ReDim CNames(UBound(C))
-			For N = 0 To UBound(C)
-				ColGrid.Col = N
-				If ChkNames.CheckState = System.Windows.Forms.CheckState.Checked Then
-					ColGrid.Text = C(N)
-					CNames(N) = ChopQ(C(N), Main.TextQ)
-				Else
-					ColGrid.Text = "Col" & CStr(N + 1)
-					CNames(N) = "Col" & Trim(Str(N + 1))
-					
-					ColGrid.Row = 1
-					ColGrid.Col = N
-					ColGrid.Text = ChopQ(C(N), Main.TextQ)
-					ColGrid.Row = 0
-				End If
-			Next 
-		Else
-			If ColGrid.Rows < 99 Then
-				If ColGrid.Row = 0 And ChkNames.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-					ColGrid.Rows = ColGrid.Rows + 2
-				Else
-					ColGrid.Rows = ColGrid.Rows + 1
-				End If
-				If Len(Main.TextQ) = 0 Then
-					C = Split(TLine, SFormat)
-				Else
-					Call MyTrim(TLine, C, OK, SFormat)
-				End If
-				
-				If OK Then 'Normal Data
-					If UBound(C) = 0 Then
-						'Only one column must be a comment line
-						ColGrid.Col = 0
-						ColGrid.Text = C(0)
-						ColGrid.ColWidth(0) = 5000
-						Exit Sub
-					ElseIf UBound(C) + 1 <= NoOfCols Then 
-						M = UBound(C)
-					Else
-						M = NoOfCols - 1
-					End If
-					For N = 0 To M
-						ColGrid.Col = N
-						ColGrid.Text = ChopQ(C(N), Main.TextQ)
-					Next 
-				End If
-			End If
-		End If
 	End Sub
 	
 	''' <summary>
@@ -243,7 +162,7 @@ Partial Friend Class Form11
 	''' grid is reset to 100 rows. The first line sets NoOfCols and CNames; if it fails the
 	''' qualifier check, IsFileValid goes False and Next refuses the file.
 	''' </summary>
-	Private Sub DelimitedPreview2(ByVal Tline As String, ByVal Init As Boolean)
+	Private Sub DelimitedPreview(ByVal Tline As String, ByVal Init As Boolean)
 		Dim C() As String
 		Dim N As Short
 		Dim M As Short
@@ -448,9 +367,7 @@ Partial Friend Class Form11
     ''' are lost too. An empty TxtQ leaves the text as it is.
     ''' </summary>
     Function ChopQ(ByVal Txt As String, ByVal TxtQ As String) As String
-		Dim S As String
-		S = Replace(Txt, TxtQ, "")
-		ChopQ = S
+		ChopQ = Replace(Txt, TxtQ, "")
 	End Function
 	
 	''' <summary>
