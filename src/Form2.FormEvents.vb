@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Imports FlexCell
 Imports System.IO
-Imports Microsoft.VisualBasic.Compatibility
 Partial Public Class Form2
 	Inherits System.Windows.Forms.Form
 
@@ -92,9 +91,6 @@ Partial Public Class Form2
     ''' SavedChanges False. Other forms are closed only once the close goes ahead.
     ''' </summary>
     Private Sub Form2_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-
-        Dim cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         Dim Response As Object
         If SavedChanges = False Then

@@ -364,13 +364,13 @@ MouseClick_Error:
     End Sub
     Public Sub mNew_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mNew.Click
         If Not (SavedChanges) Then
-            Dim xz As MsgBoxResult = MsgBox("Do you want to save the changes?", MsgBoxStyle.YesNoCancel)
-            If xz = MsgBoxResult.Yes Then
+            Dim Response As MsgBoxResult = MsgBox("Do you want to save the changes?", MsgBoxStyle.YesNoCancel)
+            If Response = MsgBoxResult.Yes Then
                 mSave_Click(mSave, New System.EventArgs())
                 If Not (SavedChanges) Then
                     Exit Sub
                 End If
-            ElseIf xz = vbCancel Then
+            ElseIf Response = vbCancel Then
                 Exit Sub
             End If
         End If

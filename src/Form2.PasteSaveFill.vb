@@ -236,10 +236,7 @@ Err_Handler:
     End Sub
 
     Public Sub mVisitWebsite_Click(eventSender As Object, eventArgs As EventArgs) Handles mVisitWebsite.Click
-        Dim WHandle As Integer
-        WHandle = Me.Handle.ToInt32
-        ' The last argument 1 is the Win32 show-normal window state.
-        ShellExecute(WHandle, "open", "https://www.vendor-site.example", "", "", 1)
+        ShellExecute(Me.Handle.ToInt32, "open", "https://www.vendor-site.example", "", "", SW_SHOWNORMAL)
     End Sub
 
     Public Sub mWaitrefresh_Click(eventSender As Object, eventArgs As EventArgs) Handles mWaitrefresh.Click

@@ -1,5 +1,3 @@
-Imports Microsoft.VisualBasic.Compatibility
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form

@@ -22,7 +22,7 @@ Friend Class LoadingOptions
         Next
         ' TryTime is a DropDownList, so this text must match one of the items "1" to "60" added
         ' above.
-        TryTime.Text = CStr(10)
+        TryTime.Text = "10"
 
         If Main.SkipSuccessRows = True Then
             SkipSuccessRowsChk.CheckState = System.Windows.Forms.CheckState.Checked

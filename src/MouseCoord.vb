@@ -15,41 +15,36 @@ Public Class MouseCoord
     End Sub
 
     Private Sub Picture1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Picture1.MouseMove
-        ' Integer division maps MouseButtons to 1 for left, 2 for right and 4 for middle, e.g.
-        ' &H200000 \ &H100000 = 2.
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = eventArgs.X
-        Dim Y As Single = eventArgs.Y
+        Dim X As Integer = eventArgs.X
+        Dim Y As Integer = eventArgs.Y
 
         On Error Resume Next
-        Me.Line1.X1 = CInt(X)
-        Me.Line1.X2 = CInt(X - 3)
+        Me.Line1.X1 = X
+        Me.Line1.X2 = X - 3
         Me.Line1.Y1 = 0
-        Me.Line1.Y2 = CInt(Y - 3)
+        Me.Line1.Y2 = Y - 3
         Me.Line2.X1 = 0
-        Me.Line2.X2 = CInt(X - 3)
-        Me.Line2.Y1 = CInt(Y)
-        Me.Line2.Y2 = CInt(Y - 3)
+        Me.Line2.X2 = X - 3
+        Me.Line2.Y1 = Y
+        Me.Line2.Y2 = Y - 3
 
-        Me.Label1.Left = CInt(X + 2)
-        Me.Label1.Top = CInt(Y - 2)
+        Me.Label1.Left = X + 2
+        Me.Label1.Top = Y - 2
         Dim p As POINT_TYPE
         ' GetCursorPos returns screen coordinates, whereas X and Y are relative to Picture1, so
         ' the label shows screen values.
-        Dim Result As Integer = GetCursorPos(p)
+        GetCursorPos(p)
 
         Label1.Text = p.x & "," & p.y
 
     End Sub
     Private Sub Picture1_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Picture1.MouseUp
+        ' Integer division maps MouseButtons to 1 for left, 2 for right and 4 for middle, e.g.
+        ' &H200000 \ &H100000 = 2.
         Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = eventArgs.X
-        Dim Y As Single = eventArgs.Y
         Dim p As POINT_TYPE
         On Error GoTo L0
-        Dim Result As Integer = GetCursorPos(p)
+        GetCursorPos(p)
         MyX = p.x
         MyY = p.y
 

@@ -123,7 +123,7 @@ Public Class UpdChromeFrm
         Catch ex As Exception
             Button1.Enabled = True
             Label1.Text = "Error occurred. Please contact Data Loader support."
-            MsgBox("Error occurred during downloading and installing the Chrome Driver." & vbCrLf & ex.ToString & vbCrLf & vbCrLf & ex.StackTrace.ToString)
+            MsgBox("Error occurred during downloading and installing the Chrome Driver." & vbCrLf & ex.ToString & vbCrLf & vbCrLf & ex.StackTrace)
             Return False
         End Try
     End Function

@@ -88,7 +88,7 @@ Public Class UpdDrvManually
             }
             proc.Start()
             Dim output As String = proc.StandardOutput.ReadToEnd()
-            Dim Ver As String() = Split(output.ToString, " ")
+            Dim Ver As String() = Split(output, " ")
             ' The second space-separated word of the -V output is taken as the version, so output
             ' starting "geckodriver 0.33.0" gives "0.33.0". A missing exe or shorter output throws
             ' and yields "".
@@ -114,7 +114,7 @@ Public Class UpdDrvManually
             }
             proc.Start()
             Dim output As String = proc.StandardOutput.ReadToEnd()
-            Dim Ver As String() = Split(output.ToString, " ")
+            Dim Ver As String() = Split(output, " ")
             Return Ver(1)
             End Using
 
@@ -137,7 +137,7 @@ Public Class UpdDrvManually
             }
             proc.Start()
             Dim output As String = proc.StandardOutput.ReadToEnd()
-            Dim Ver As String() = Split(output.ToString, " ")
+            Dim Ver As String() = Split(output, " ")
             ' msedgedriver output is read at the fourth word (index 3), not the second as for the
             ' other two drivers.
             Return Ver(3)
@@ -156,8 +156,7 @@ Public Class UpdDrvManually
             Exit Sub
         End If
 
-        Dim result = UpdChromeFrm.DownloadAndInstallChromeDriver
-        If result = True Then
+        If UpdChromeFrm.DownloadAndInstallChromeDriver() Then
             Label2.Text = "Driver updated successfully"
             Label22.Text = "Current Chrome Driver Ver.:" & GetChrDriverVer()
         End If
@@ -217,7 +216,6 @@ Public Class UpdDrvManually
 
         Try
 
-            Dim folder As String = DrvFolder
             Dim latestversion As String = GetFFLatestVersion()
             ' GetFFUrl fetches the release page a second time. Both fetches must return the same
             ' version, or the saved zip name will not match the downloaded URL.
@@ -230,8 +228,7 @@ Public Class UpdDrvManually
             Thread.Sleep(200)
             Application.DoEvents()
             Using downloadClient As New WebClient()
-                Dim filename As String = FFDrvUrl
-                downloadClient.DownloadFile(filename, DrvFolder & "\" & oldfilename)
+                downloadClient.DownloadFile(FFDrvUrl, DrvFolder & "\" & oldfilename)
             End Using
             Label6.Text = "File downloaded."
             Thread.Sleep(100)
@@ -272,7 +269,7 @@ Public Class UpdDrvManually
             Label6.Text = "Error occurred. Please contact Data Loader support."
             MsgBox("Error occurred during downloading and installing the Firefox Driver." &
                    vbCrLf & ex.ToString &
-                   vbCrLf & vbCrLf & ex.StackTrace.ToString)
+                   vbCrLf & vbCrLf & ex.StackTrace)
             Return False
         End Try
 

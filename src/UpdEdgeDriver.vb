@@ -147,7 +147,7 @@ Public Class UpdEdgeDriver
             ' The button is re-enabled so the user can close the dialog after a failure.
             Button1.Enabled = True
             Label1.Text = "Error occurred. Please contact Data Loader support."
-            MsgBox("Error occurred during downloading and installing the Edge Driver." + vbCrLf + ex.ToString() + vbCrLf + vbCrLf + ex.StackTrace.ToString)
+            MsgBox("Error occurred during downloading and installing the Edge Driver." + vbCrLf + ex.ToString() + vbCrLf + vbCrLf + ex.StackTrace)
             If (My.Computer.FileSystem.DirectoryExists(toFolder)) Then
                 My.Computer.FileSystem.DeleteDirectory(toFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
             End If

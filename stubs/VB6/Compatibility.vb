@@ -4,34 +4,6 @@ Imports System.ComponentModel
 
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 
-    Public Module Support
-        Private Function Dpi(horizontal As Boolean) As Single
-            Try
-                Using g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
-                    Return If(horizontal, g.DpiX, g.DpiY)
-                End Using
-            Catch
-                Return 96
-            End Try
-        End Function
-
-        Public Function TwipsPerPixelX() As Single
-            Return 1440 / Dpi(True)
-        End Function
-
-        Public Function TwipsPerPixelY() As Single
-            Return 1440 / Dpi(False)
-        End Function
-
-        Public Function PixelsToTwipsX(x As Double) As Double
-            Return x * TwipsPerPixelX()
-        End Function
-
-        Public Function PixelsToTwipsY(y As Double) As Double
-            Return y * TwipsPerPixelY()
-        End Function
-    End Module
-
     ''' <summary>Groups radio buttons by index and raises one CheckedChanged for all of them.</summary>
     Public Class RadioButtonArray
         Inherits Component
