@@ -155,8 +155,8 @@ Friend Class LoadingOptions
                 Exit Sub
             End If
 
-            ' The upper bound subtracts the same offset added at 826, so EndRow never exceeds
-            ' LastN. ToRows below FromRows is rejected as well.
+            ' The upper bound subtracts the same offset that is added to EndRow below, so EndRow
+            ' never exceeds LastN. ToRows below FromRows is rejected as well.
             If Int(CDbl(ToRows.Text)) > Main.LastN - (Form2.Grid1.FixedRows - 1) Or Int(CDbl(ToRows.Text)) < 1 Or Int(CDbl(ToRows.Text)) < Int(CDbl(FromRows.Text)) Then
 
                 MsgBox("Invalid Number. Must be between 1 and " & CStr(Main.LastN - (Form2.Grid1.FixedRows - 1)))
