@@ -27,8 +27,8 @@ Partial Class AddFormFieldFrm
     Public WithEvents Text1 As System.Windows.Forms.TextBox
     Public WithEvents Label5 As System.Windows.Forms.Label
     Public WithEvents Picture1 As System.Windows.Forms.Panel
-    Public WithEvents BelvanorButton2 As System.Windows.Forms.Button
-    Public WithEvents BelvanorButton1 As System.Windows.Forms.Button
+    Public WithEvents CancelBtn As System.Windows.Forms.Button
+    Public WithEvents SaveBtn As System.Windows.Forms.Button
     Public WithEvents FieldType As System.Windows.Forms.ComboBox
 	Public WithEvents FieldName As System.Windows.Forms.TextBox
 	Public WithEvents Label7 As System.Windows.Forms.Label
@@ -52,8 +52,8 @@ Partial Class AddFormFieldFrm
         Me.List1 = New System.Windows.Forms.ListBox
         Me.Text1 = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
-        Me.BelvanorButton2 = New System.Windows.Forms.Button
-        Me.BelvanorButton1 = New System.Windows.Forms.Button
+        Me.CancelBtn = New System.Windows.Forms.Button
+        Me.SaveBtn = New System.Windows.Forms.Button
         Me.FieldType = New System.Windows.Forms.ComboBox
         Me.FieldName = New System.Windows.Forms.TextBox
         Me.Label7 = New System.Windows.Forms.Label
@@ -189,25 +189,25 @@ Partial Class AddFormFieldFrm
         Me.Label5.Size = New System.Drawing.Size(0, 14)
         Me.Label5.TabIndex = 13
         '
-        'BelvanorButton2
+        'CancelBtn
         '
-        Me.BelvanorButton2.BackgroundImage = CType(resources.GetObject("BelvanorButton2.BackgroundImage"), System.Drawing.Image)
-        Me.BelvanorButton2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.BelvanorButton2.Location = New System.Drawing.Point(21, 3)
-        Me.BelvanorButton2.Name = "BelvanorButton2"
-        Me.BelvanorButton2.Size = New System.Drawing.Size(128, 39)
-        Me.BelvanorButton2.TabIndex = 10
-        Me.BelvanorButton2.Text = "Cancel"
+        Me.CancelBtn.BackgroundImage = CType(resources.GetObject("CancelBtn.BackgroundImage"), System.Drawing.Image)
+        Me.CancelBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.CancelBtn.Location = New System.Drawing.Point(21, 3)
+        Me.CancelBtn.Name = "CancelBtn"
+        Me.CancelBtn.Size = New System.Drawing.Size(128, 39)
+        Me.CancelBtn.TabIndex = 10
+        Me.CancelBtn.Text = "Cancel"
         '
-        'BelvanorButton1
+        'SaveBtn
         '
-        Me.BelvanorButton1.BackgroundImage = CType(resources.GetObject("BelvanorButton1.BackgroundImage"), System.Drawing.Image)
-        Me.BelvanorButton1.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.BelvanorButton1.Location = New System.Drawing.Point(475, 3)
-        Me.BelvanorButton1.Name = "BelvanorButton1"
-        Me.BelvanorButton1.Size = New System.Drawing.Size(128, 39)
-        Me.BelvanorButton1.TabIndex = 11
-        Me.BelvanorButton1.Text = "Save"
+        Me.SaveBtn.BackgroundImage = CType(resources.GetObject("SaveBtn.BackgroundImage"), System.Drawing.Image)
+        Me.SaveBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.SaveBtn.Location = New System.Drawing.Point(475, 3)
+        Me.SaveBtn.Name = "SaveBtn"
+        Me.SaveBtn.Size = New System.Drawing.Size(128, 39)
+        Me.SaveBtn.TabIndex = 11
+        Me.SaveBtn.Text = "Save"
         '
         'FieldType
         '
@@ -349,8 +349,8 @@ Partial Class AddFormFieldFrm
         '
         Me.Panel1.BackColor = System.Drawing.Color.Transparent
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Controls.Add(Me.BelvanorButton1)
-        Me.Panel1.Controls.Add(Me.BelvanorButton2)
+        Me.Panel1.Controls.Add(Me.SaveBtn)
+        Me.Panel1.Controls.Add(Me.CancelBtn)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel1.Location = New System.Drawing.Point(0, 288)
         Me.Panel1.Name = "Panel1"

@@ -65,7 +65,7 @@ Friend Class AddFormFieldFrm
 		
 	End Sub
 	
-    Private Sub BelvanorButton1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton1.Click
+    Private Sub SaveBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles SaveBtn.Click
 
         If Len(FieldName.Text) <= 0 And Len(FieldID.Text) <= 0 Then
             ' Back and forward links may be saved with neither an ID nor a name; every other type
@@ -181,7 +181,7 @@ Friend Class AddFormFieldFrm
 	''' <summary>
 	''' Closes without touching the grid.
 	''' </summary>
-	Private Sub BelvanorButton2_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton2.Click
+	Private Sub CancelBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CancelBtn.Click
 		Me.Close()
 	End Sub
 	
@@ -194,7 +194,7 @@ Friend Class AddFormFieldFrm
 		Form2.Grid1.Column(Form2.Grid1.ActiveCell.Col).Locked = False
 	End Sub
 	
-	Private Sub BelvanorButton3_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub HelpBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
         Main.ShowHDLHelp()
 	End Sub
 

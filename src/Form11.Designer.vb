@@ -72,7 +72,7 @@ Partial Class Form11
         Me.Image1 = New System.Windows.Forms.PictureBox()
         Me.Option1 = New Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray(Me.components)
         Me.ColGrid = New AxMSFlexGridLib.AxMSFlexGrid()
-        Me.BelvanorButton1 = New System.Windows.Forms.Button()
+        Me.HelpButt = New System.Windows.Forms.Button()
         Me.Frame1.SuspendLayout()
         Me.Picture1.SuspendLayout()
         Me.Frame2.SuspendLayout()
@@ -94,7 +94,7 @@ Partial Class Form11
         Me.Frame1.BackColor = System.Drawing.Color.White
         Me.Frame1.Controls.Add(Me.NxtButt)
         Me.Frame1.Controls.Add(Me.CnclButt)
-        Me.Frame1.Controls.Add(Me.BelvanorButton1)
+        Me.Frame1.Controls.Add(Me.HelpButt)
         Me.Frame1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Frame1.ForeColor = System.Drawing.SystemColors.WindowText
         Me.Frame1.Location = New System.Drawing.Point(0, 355)
@@ -382,13 +382,13 @@ Partial Class Form11
         Me.ColGrid.Size = New System.Drawing.Size(406, 108)
         Me.ColGrid.TabIndex = 23
         '
-        'BelvanorButton1
+        'HelpButt
         '
-        Me.BelvanorButton1.Location = New System.Drawing.Point(5, 10)
-        Me.BelvanorButton1.Name = "BelvanorButton1"
-        Me.BelvanorButton1.Size = New System.Drawing.Size(115, 36)
-        Me.BelvanorButton1.TabIndex = 18
-        Me.BelvanorButton1.Text = "Help"
+        Me.HelpButt.Location = New System.Drawing.Point(5, 10)
+        Me.HelpButt.Name = "HelpButt"
+        Me.HelpButt.Size = New System.Drawing.Size(115, 36)
+        Me.HelpButt.TabIndex = 18
+        Me.HelpButt.Text = "Help"
         '
         'Form11
         '
@@ -430,6 +430,6 @@ Partial Class Form11
 
     End Sub
     Friend WithEvents ColGrid As AxMSFlexGridLib.AxMSFlexGrid
-    Public WithEvents BelvanorButton1 As System.Windows.Forms.Button
+    Public WithEvents HelpButt As System.Windows.Forms.Button
 #End Region
 End Class

@@ -112,7 +112,7 @@ Partial Friend Class Form11
 		If Len(TextPreview.Text) Then Call LoadTextFile()
 	End Sub
 	
-	Private Sub BelvanorButton1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton1.Click
+	Private Sub HelpButt_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles HelpButt.Click
 		Call ShowHDLHelp()
 	End Sub
 	

@@ -262,10 +262,6 @@ Err_Handler:
         mUndo.Enabled = True
     End Sub
 
-    Private Sub BelvanorButton1_Click()
-
-    End Sub
-
     Private Sub DoFill(ByVal Txt As String, ByVal Curr_Row As Double, ByVal Curr_Col As Short, ByVal Direction As String)
         Dim J, K, RStart, REnd As Integer
         Dim I, CellColor, CellCommentsVis, CellValue, CellFontColor, CellFontName, CellFontSize

@@ -22,7 +22,7 @@ Partial Class Form32
 	Public WithEvents HelpBtn As System.Windows.Forms.Button
 	Public WithEvents LogTxt As System.Windows.Forms.TextBox
 	Public WithEvents StartBtn As System.Windows.Forms.Button
-	Public WithEvents BelvanorButton1 As System.Windows.Forms.Button
+	Public WithEvents CloseBtn As System.Windows.Forms.Button
 	Public WithEvents ImageList1 As System.Windows.Forms.ImageList
 	Public WithEvents PB2 As System.Windows.Forms.ProgressBar
 	Public WithEvents Label2 As System.Windows.Forms.Label

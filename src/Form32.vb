@@ -619,7 +619,7 @@ NoMore:
 		Next j
 		GetRadioValue = CurVal
 	End Function
-	Private Sub BelvanorButton1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton1.Click
+	Private Sub CloseBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CloseBtn.Click
 		Me.Close()
 	End Sub
 	''' <summary>

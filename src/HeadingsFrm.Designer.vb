@@ -18,9 +18,9 @@ Partial Class HeadingsFrm
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-    Public WithEvents BelvanorButton1 As System.Windows.Forms.Button
+    Public WithEvents OKBtn As System.Windows.Forms.Button
     Public WithEvents HeadGrid1 As FlexCell.Grid
-	Public WithEvents BelvanorButton2 As System.Windows.Forms.Button
+	Public WithEvents CancelBtn As System.Windows.Forms.Button
 	Public WithEvents Label2 As System.Windows.Forms.Label
 	Public WithEvents Label1 As System.Windows.Forms.Label
 	'NOTE: The following procedure is required by the Windows Form Designer
@@ -30,26 +30,26 @@ Partial Class HeadingsFrm
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(HeadingsFrm))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.BelvanorButton1 = New System.Windows.Forms.Button()
+        Me.OKBtn = New System.Windows.Forms.Button()
         Me.HeadGrid1 = New FlexCell.Grid()
-        Me.BelvanorButton2 = New System.Windows.Forms.Button()
+        Me.CancelBtn = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
-        'BelvanorButton1
+        'OKBtn
         '
-        Me.BelvanorButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BelvanorButton1.BackColor = System.Drawing.SystemColors.Control
-        Me.BelvanorButton1.BackgroundImage = CType(resources.GetObject("BelvanorButton1.BackgroundImage"), System.Drawing.Image)
-        Me.BelvanorButton1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.BelvanorButton1.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.BelvanorButton1.Location = New System.Drawing.Point(364, 74)
-        Me.BelvanorButton1.Name = "BelvanorButton1"
-        Me.BelvanorButton1.Size = New System.Drawing.Size(128, 29)
-        Me.BelvanorButton1.TabIndex = 3
-        Me.BelvanorButton1.Text = "OK"
-        Me.BelvanorButton1.UseVisualStyleBackColor = False
+        Me.OKBtn.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.OKBtn.BackColor = System.Drawing.SystemColors.Control
+        Me.OKBtn.BackgroundImage = CType(resources.GetObject("OKBtn.BackgroundImage"), System.Drawing.Image)
+        Me.OKBtn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.OKBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.OKBtn.Location = New System.Drawing.Point(364, 74)
+        Me.OKBtn.Name = "OKBtn"
+        Me.OKBtn.Size = New System.Drawing.Size(128, 29)
+        Me.OKBtn.TabIndex = 3
+        Me.OKBtn.Text = "OK"
+        Me.OKBtn.UseVisualStyleBackColor = False
         '
         'HeadGrid1
         '
@@ -64,19 +64,19 @@ Partial Class HeadingsFrm
         Me.HeadGrid1.TabIndex = 2
         Me.HeadGrid1.UncheckedImage = Nothing
         '
-        'BelvanorButton2
+        'CancelBtn
         '
-        Me.BelvanorButton2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BelvanorButton2.BackColor = System.Drawing.SystemColors.Control
-        Me.BelvanorButton2.BackgroundImage = CType(resources.GetObject("BelvanorButton2.BackgroundImage"), System.Drawing.Image)
-        Me.BelvanorButton2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.BelvanorButton2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.BelvanorButton2.Location = New System.Drawing.Point(214, 73)
-        Me.BelvanorButton2.Name = "BelvanorButton2"
-        Me.BelvanorButton2.Size = New System.Drawing.Size(128, 29)
-        Me.BelvanorButton2.TabIndex = 4
-        Me.BelvanorButton2.Text = "Cancel"
-        Me.BelvanorButton2.UseVisualStyleBackColor = False
+        Me.CancelBtn.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.CancelBtn.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelBtn.BackgroundImage = CType(resources.GetObject("CancelBtn.BackgroundImage"), System.Drawing.Image)
+        Me.CancelBtn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.CancelBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.CancelBtn.Location = New System.Drawing.Point(214, 73)
+        Me.CancelBtn.Name = "CancelBtn"
+        Me.CancelBtn.Size = New System.Drawing.Size(128, 29)
+        Me.CancelBtn.TabIndex = 4
+        Me.CancelBtn.Text = "Cancel"
+        Me.CancelBtn.UseVisualStyleBackColor = False
         '
         'Label2
         '
@@ -113,9 +113,9 @@ Partial Class HeadingsFrm
         Me.BackColor = System.Drawing.Color.White
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.ClientSize = New System.Drawing.Size(498, 108)
-        Me.Controls.Add(Me.BelvanorButton1)
+        Me.Controls.Add(Me.OKBtn)
         Me.Controls.Add(Me.HeadGrid1)
-        Me.Controls.Add(Me.BelvanorButton2)
+        Me.Controls.Add(Me.CancelBtn)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Cursor = System.Windows.Forms.Cursors.Default

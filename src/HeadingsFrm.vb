@@ -24,7 +24,7 @@ Friend Class HeadingsFrm
 		HeadChange = True
 	End Sub
 	
-    Private Sub BelvanorButton1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton1.Click
+    Private Sub OKBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles OKBtn.Click
         ' A grid with at most one fixed row is initialized first, and the column count is read
         ' again so the copy loop matches it.
         If Form2.Grid1.FixedRows <= 1 Then
@@ -43,7 +43,7 @@ Friend Class HeadingsFrm
         Me.Close()
 	End Sub
 	
-    Private Sub BelvanorButton2_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton2.Click
+    Private Sub CancelBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CancelBtn.Click
 		Me.Close()
 	End Sub
 	

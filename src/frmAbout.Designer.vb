@@ -19,7 +19,7 @@ Partial Class frmAbout
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-	Public WithEvents BelvanorButton1 As System.Windows.Forms.Button
+	Public WithEvents CloseBtn As System.Windows.Forms.Button
 	Public WithEvents Line2 As Microsoft.VisualBasic.PowerPacks.LineShape
 	Public WithEvents Label6 As System.Windows.Forms.Label
 	Public WithEvents Label8 As System.Windows.Forms.Label
@@ -35,7 +35,7 @@ Partial Class frmAbout
 		Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
 		Me.Line2 = New Microsoft.VisualBasic.PowerPacks.LineShape()
 		Me.Line1 = New Microsoft.VisualBasic.PowerPacks.LineShape()
-		Me.BelvanorButton1 = New System.Windows.Forms.Button()
+		Me.CloseBtn = New System.Windows.Forms.Button()
 		Me.Label6 = New System.Windows.Forms.Label()
 		Me.Label8 = New System.Windows.Forms.Label()
 		Me.Label4 = New System.Windows.Forms.Label()
@@ -70,16 +70,16 @@ Partial Class frmAbout
 		Me.Line1.Y1 = 116
 		Me.Line1.Y2 = 116
 		'
-		'BelvanorButton1
+		'CloseBtn
 		'
-		Me.BelvanorButton1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-		Me.BelvanorButton1.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-		Me.BelvanorButton1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-		Me.BelvanorButton1.Location = New System.Drawing.Point(413, 107)
-		Me.BelvanorButton1.Name = "BelvanorButton1"
-		Me.BelvanorButton1.Size = New System.Drawing.Size(167, 31)
-		Me.BelvanorButton1.TabIndex = 6
-		Me.BelvanorButton1.Text = "Close"
+		Me.CloseBtn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+		Me.CloseBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+		Me.CloseBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+		Me.CloseBtn.Location = New System.Drawing.Point(413, 107)
+		Me.CloseBtn.Name = "CloseBtn"
+		Me.CloseBtn.Size = New System.Drawing.Size(167, 31)
+		Me.CloseBtn.TabIndex = 6
+		Me.CloseBtn.Text = "Close"
 		'
 		'Label6
 		'
@@ -145,7 +145,7 @@ Partial Class frmAbout
 		Me.ClientSize = New System.Drawing.Size(591, 149)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.LinkLabel1)
-		Me.Controls.Add(Me.BelvanorButton1)
+		Me.Controls.Add(Me.CloseBtn)
 		Me.Controls.Add(Me.Label6)
 		Me.Controls.Add(Me.Label8)
 		Me.Controls.Add(Me.Label4)

@@ -8,7 +8,7 @@ Friend Class frmAbout
 		
 	End Sub
 	
-	Private Sub BelvanorButton1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton1.Click
+	Private Sub CloseBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CloseBtn.Click
 
 		' The form's control box is turned off, so this button takes its place.
 		Me.Close()

@@ -19,8 +19,8 @@ Partial Class frmAboutTrial
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-	Public WithEvents BelvanorButton2 As System.Windows.Forms.Button
-	Public WithEvents BelvanorButton1 As System.Windows.Forms.Button
+	Public WithEvents BuyBtn As System.Windows.Forms.Button
+	Public WithEvents CloseBtn As System.Windows.Forms.Button
 	Public WithEvents Label5 As System.Windows.Forms.Label
 	Public WithEvents Label1 As System.Windows.Forms.Label
 	Public WithEvents Line2 As Microsoft.VisualBasic.PowerPacks.LineShape
@@ -39,8 +39,8 @@ Partial Class frmAboutTrial
 		Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
 		Me.Line2 = New Microsoft.VisualBasic.PowerPacks.LineShape()
 		Me.Line1 = New Microsoft.VisualBasic.PowerPacks.LineShape()
-		Me.BelvanorButton2 = New System.Windows.Forms.Button()
-		Me.BelvanorButton1 = New System.Windows.Forms.Button()
+		Me.BuyBtn = New System.Windows.Forms.Button()
+		Me.CloseBtn = New System.Windows.Forms.Button()
 		Me.Label5 = New System.Windows.Forms.Label()
 		Me.Label1 = New System.Windows.Forms.Label()
 		Me.Label6 = New System.Windows.Forms.Label()
@@ -77,29 +77,29 @@ Partial Class frmAboutTrial
 		Me.Line1.Y1 = 310
 		Me.Line1.Y2 = 310
 		'
-		'BelvanorButton2
+		'BuyBtn
 		'
-		Me.BelvanorButton2.BackgroundImage = CType(resources.GetObject("BelvanorButton2.BackgroundImage"), System.Drawing.Image)
-		Me.BelvanorButton2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-		Me.BelvanorButton2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-		Me.BelvanorButton2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-		Me.BelvanorButton2.Location = New System.Drawing.Point(412, 301)
-		Me.BelvanorButton2.Name = "BelvanorButton2"
-		Me.BelvanorButton2.Size = New System.Drawing.Size(168, 31)
-		Me.BelvanorButton2.TabIndex = 7
-		Me.BelvanorButton2.Text = "Buy it!"
+		Me.BuyBtn.BackgroundImage = CType(resources.GetObject("BuyBtn.BackgroundImage"), System.Drawing.Image)
+		Me.BuyBtn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+		Me.BuyBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+		Me.BuyBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+		Me.BuyBtn.Location = New System.Drawing.Point(412, 301)
+		Me.BuyBtn.Name = "BuyBtn"
+		Me.BuyBtn.Size = New System.Drawing.Size(168, 31)
+		Me.BuyBtn.TabIndex = 7
+		Me.BuyBtn.Text = "Buy it!"
 		'
-		'BelvanorButton1
+		'CloseBtn
 		'
-		Me.BelvanorButton1.BackgroundImage = CType(resources.GetObject("BelvanorButton1.BackgroundImage"), System.Drawing.Image)
-		Me.BelvanorButton1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-		Me.BelvanorButton1.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-		Me.BelvanorButton1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-		Me.BelvanorButton1.Location = New System.Drawing.Point(413, 255)
-		Me.BelvanorButton1.Name = "BelvanorButton1"
-		Me.BelvanorButton1.Size = New System.Drawing.Size(167, 31)
-		Me.BelvanorButton1.TabIndex = 6
-		Me.BelvanorButton1.Text = "Close"
+		Me.CloseBtn.BackgroundImage = CType(resources.GetObject("CloseBtn.BackgroundImage"), System.Drawing.Image)
+		Me.CloseBtn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+		Me.CloseBtn.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+		Me.CloseBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+		Me.CloseBtn.Location = New System.Drawing.Point(413, 255)
+		Me.CloseBtn.Name = "CloseBtn"
+		Me.CloseBtn.Size = New System.Drawing.Size(167, 31)
+		Me.CloseBtn.TabIndex = 6
+		Me.CloseBtn.Text = "Close"
 		'
 		'Label5
 		'
@@ -192,8 +192,8 @@ Partial Class frmAboutTrial
 		Me.ClientSize = New System.Drawing.Size(591, 343)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.LinkLabel1)
-		Me.Controls.Add(Me.BelvanorButton2)
-		Me.Controls.Add(Me.BelvanorButton1)
+		Me.Controls.Add(Me.BuyBtn)
+		Me.Controls.Add(Me.CloseBtn)
 		Me.Controls.Add(Me.Label5)
 		Me.Controls.Add(Me.Label1)
 		Me.Controls.Add(Me.Label6)

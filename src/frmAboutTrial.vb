@@ -14,20 +14,20 @@ Friend Class frmAboutTrial
 		ShellExecute(Me.Handle.ToInt32, "open", "http://www.product-site.example/purchase_it.htm", "", "", SW_SHOWNORMAL)
 	End Sub
 	
-	Private Sub BelvanorButton1_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton1.Click
+	Private Sub CloseBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CloseBtn.Click
 
 		' The form's control box is turned off, so this button takes its place.
 		Me.Close()
 		
 	End Sub
 	
-	Private Sub BelvanorButton2_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BelvanorButton2.Click
+	Private Sub BuyBtn_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles BuyBtn.Click
 		
         ShellExecute((Me.Handle.ToInt32), "open", "http://www.product-site.example/purchase_it.htm", "", "", SW_SHOWNORMAL)
 		
 	End Sub
 	
-	Private Sub BelvanorButton2_KeyPress(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BelvanorButton2.KeyPress
+	Private Sub BuyBtn_KeyPress(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BuyBtn.KeyPress
 		
 		' Character 13 is Enter and 32 is Space.
 		If (e.KeyChar = Convert.ToChar(13) Or e.KeyChar = Convert.ToChar(32)) Then

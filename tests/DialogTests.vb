@@ -71,7 +71,7 @@ Public Class DialogTests
                   Dim Told As String = ""
                   WhenShown(Of frmAboutTrial)(Sub(f)
                                                   Told = f.Label1.Text
-                                                  f.BelvanorButton1.PerformClick()
+                                                  f.CloseBtn.PerformClick()
                                               End Sub)
                   Form2.mAbout_Click(Form2.mAbout, EventArgs.Empty)
                   Assert.Contains("not more than 25 rows", Told)
@@ -80,7 +80,7 @@ Public Class DialogTests
                   Try
                       WhenShown(Of frmAbout)(Sub(f)
                                                  Told = f.Label8.Text
-                                                 f.BelvanorButton1.PerformClick()
+                                                 f.CloseBtn.PerformClick()
                                              End Sub)
                       Form2.mAbout_Click(Form2.mAbout, EventArgs.Empty)
                       Assert.Equal("HTML Forms Data Loader Ver. 1.0", Told)

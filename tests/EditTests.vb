@@ -201,7 +201,7 @@ Public Class EditTests
                                                     f.FieldType.SelectedItem = "Text"
                                                     f.FieldID.Text = ""
                                                     f.FieldName.Text = ""
-                                                    f.BeginInvoke(Sub() f.BelvanorButton1.PerformClick())
+                                                    f.BeginInvoke(Sub() f.SaveBtn.PerformClick())
                                                 End Sub)
                   AnswerMsgBox(DialogResult.OK)
                   WhenShown(Of AddFormFieldFrm)(Sub(f)
@@ -210,7 +210,7 @@ Public Class EditTests
                                                     f.FieldName.Text = "mail"
                                                     f.UFldName.Text = "E-mail"
                                                     f.XPathFld.Text = "//input[@id='email']"
-                                                    f.BeginInvoke(Sub() f.BelvanorButton1.PerformClick())
+                                                    f.BeginInvoke(Sub() f.SaveBtn.PerformClick())
                                                 End Sub)
                   Try
                       Form2.mNewFormField_Click(Form2.mNewFormField, EventArgs.Empty)
@@ -328,7 +328,7 @@ Public Class EditTests
                                                 View.BeginEdit(True)
                                                 View.EditingControl.Text = "First name"
                                                 View.EndEdit()
-                                                f.BelvanorButton1.PerformClick()
+                                                f.OKBtn.PerformClick()
                                             End Sub)
                   Try
                       Form2.HeadBtn.PerformClick()
